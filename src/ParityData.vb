@@ -1,0 +1,33 @@
+Imports Trader.UI
+Public Class ParityData
+    Inherits BindingList(Of UIParity)
+    Dim sc As New MSScriptControl.ScriptControl
+    Public Sub New(ByVal ISynchronize As System.ComponentModel.ISynchronizeInvoke)
+        Me.ISynchronize = ISynchronize
+    End Sub
+    Public Sub Read()
+        Try
+            Dim Rowno As Integer = 0
+            Dim Updated As New List(Of UIParity)
+            Updated = UIParity.ToList().OrderBy(Function(x) x.RowNo).ToList
+
+            For Each UI As UIParity In Updated
+                Dim nIndex As Integer = Me.ToList().FindIndex(Function(f) f.Id = UI.Id)
+                If nIndex = -1 Then
+                    Me.Add(UI)
+                Else
+                    Me(nIndex).Update(UI)
+                End If
+            Next
+            Me.FastRemoveAll(Function(e) Not Updated.ToList().Exists(Function(N) N.Id = e.Id))
+            Updated = Nothing
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Public Function ItemAt(ByVal ParityId As Integer) As UIParity
+        Return Me.ToList().Find(Function(f) f.Id = ParityId)
+    End Function
+
+End Class

@@ -1,0 +1,76 @@
+Namespace UI
+''' <summary>
+''' Net open amounts, one row per client and parity.
+''' </summary>
+Public Class OpenOrders : Inherits BindingList(Of OrderItem)
+    Public Sub New(ByVal ISynchronize As System.ComponentModel.ISynchronizeInvoke)
+        MyBase.New()
+        Me.ISynchronize = ISynchronize
+    End Sub
+
+    Public Overloads Sub Add(ByVal Trans As UITransaction)
+        Dim MatchParity = Function(f As UIParity) f.Id = Trans.ParityId
+        Dim Parity = SOLVETOR.Parities.ToList().Find(MatchParity)
+        If Parity Is Nothing Then
+            Exit Sub
+        End If
+        Dim Order = Trans
+        Dim newItm = New OrderItem
+        Dim Amount As Double
+        Dim Total As Double
+        ' Any other transaction type still reaches the merge below with a blank item: ClientId 0,
+        ' ParityId 0 and zero amounts.
+        If Order.TransType = TransactionType.EMIR Then
+            Amount = Order.Amount
+            Total = Order.Total
+            newItm.ClientId = Order.AccountId
+            newItm.ClientName = Order.AccountName
+            newItm.Symbol = Order.Parity
+            newItm.ParityId = Order.ParityId
+            ' Gelen ALIS and Giden SATIS keep Amount positive and make Total negative; the other
+            ' two cases do the reverse. Example: Gelen ALIS with Amount 100 and Total 3000 gives
+            ' 100 and -3000.
+            If Order.Direction = Direction.Gelen And Order.OrderType = OrderType.ALIS Then
+                newItm.ClientId = Order.AccountId
+                newItm.ClientName = Order.AccountName
+                Amount = +Amount
+                Total = -1 * Total
+            ElseIf Order.Direction = Direction.Gelen And Order.OrderType = OrderType.SATIS Then
+                newItm.ClientId = Order.AccountId
+                newItm.ClientName = Order.AccountName
+                Amount = -1 * Amount
+                Total = +Total
+            End If
+
+            ' For Giden the counterparty's ClientId and ClientName replace the account set above.
+            If Order.Direction = Direction.Giden And Order.OrderType = OrderType.ALIS Then
+                newItm.ClientId = Order.ClientId
+                newItm.ClientName = Order.ClientName
+                Amount = -1 * Amount
+                Total = +Total
+            ElseIf Order.Direction = Direction.Giden And Order.OrderType = OrderType.SATIS Then
+                newItm.ClientId = Order.ClientId
+                newItm.ClientName = Order.ClientName
+                Amount = +Amount
+                Total = -1 * Total
+            End If
+            newItm.Amount = Amount
+            newItm.Total = Total
+
+        End If
+        ' Merging by parity and client lets opposite orders cancel each other out in Amount and
+        ' Total.
+        Dim MatchItem = Function(f As OrderItem) f.ParityId = newItm.ParityId And f.ClientId = newItm.ClientId
+        Dim index = Me.ToList().FindIndex(MatchItem)
+        If index >= 0 Then
+            Item(index).Amount += newItm.Amount
+            Item(index).Total += newItm.Total
+        Else
+            MyBase.Add(newItm)
+        End If
+        Order = Nothing
+    End Sub
+
+
+End Class
+End Namespace
