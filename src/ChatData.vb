@@ -3,7 +3,7 @@
 ''' arrive for the same terminal.
 ''' </summary>
 Public Class ChatData
-    Inherits System.ComponentModel.BindingList(Of ChatMessage)
+    Inherits BindingList(Of ChatMessage)
     Implements IDisposable
 
     Private _TerminalNo As String

@@ -84,7 +84,7 @@ Public Class ChatForm
         If Not String.IsNullOrEmpty(Me.TxtMessage.Text) And Not OldStatus Then
             OldStatus = True
             Using Socket As New SocketMessage
-                Socket.Command = DORDERIX.ASMES.CommandType.MessageWrite
+                Socket.Command = HIK.ASMES.CommandType.MessageWrite
                 Socket.arg = {Program.AccountId.ToString,
                               Me.ChatFriend.ClientId.ToString, "1"}
                 Socket.SendWithThread()
@@ -93,7 +93,7 @@ Public Class ChatForm
         If String.IsNullOrEmpty(Me.TxtMessage.Text) And OldStatus Then
             OldStatus = False
             Using Socket As New SocketMessage
-                Socket.Command = DORDERIX.ASMES.CommandType.MessageWrite
+                Socket.Command = HIK.ASMES.CommandType.MessageWrite
                 Socket.arg = {Program.AccountId.ToString, Me.ChatFriend.ClientId.ToString, "0"}
                 Socket.SendWithThread()
             End Using

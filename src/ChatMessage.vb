@@ -84,7 +84,7 @@ Public Class ChatMessage
     End Property
     Function Send() As Boolean
         Using Socket As New SocketMessage
-            Socket.Command = DORDERIX.ASMES.CommandType.Message
+            Socket.Command = HIK.ASMES.CommandType.Message
             Socket.arg = {Program.AccountId, Me.ClientId, Me.Message}
             ' Saved locally only after the socket send succeeds. If the save then fails, False is
             ' returned even though the message went out.

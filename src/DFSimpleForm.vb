@@ -18,7 +18,7 @@ Public Class DFSimpleForm
     ''' System.Threading.Timer calls RefreshGrid on a pool thread every 2000 ms, starting 2 s after
     ''' the form is built, so RefreshGrid must marshal to the UI thread itself.
     ''' </summary>
-    Dim timer As New Threading.Timer(AddressOf RefreshGrid, Nothing, 2000, 2000)
+    Dim timer As New Threading.Timer(Sub(state) RefreshGrid(), Nothing, 2000, 2000)
 
     Shared Sub New()
         DevExpress.Skins.SkinManager.EnableFormSkins()
@@ -103,7 +103,7 @@ Public Class DFSimpleForm
             ' The member id is padded to four digits, for example 42 becomes "0042".
             Me.Text = Program.Server.Provider & "-" & "[" & Program.Member.CompanyName & "(" & Program.Member.Id.ToString("0000") & ")" & "]"
             Using m As New SocketMessage
-                m.Command = DORDERIX.ASMES.CommandType.Terminate
+                m.Command = HIK.ASMES.CommandType.Terminate
                 m.arg = New String() {Program.AccountId}
                 m.Send()
             End Using

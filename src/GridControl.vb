@@ -129,7 +129,7 @@ Public Class GridControl
         If HasIsActive AndAlso Not View.GetRowCellValue(e.RowHandle, "IsActive") Then
             e.Appearance.BackColor = SkinColor(DevExpress.Skins.CommonColors.DisabledControl)
             e.Appearance.ForeColor = SkinColor(DevExpress.Skins.CommonColors.DisabledText)
-            e.Appearance.FontStyleDelta = Drawing.FontStyle.Strikeout
+            e.Appearance.FontStyleDelta = System.Drawing.FontStyle.Strikeout
         Else
             If e.Column.FieldName = "Buy" Or e.Column.FieldName = "Sell" Or _
                 e.Column.FieldName = "BuyPrice" Or e.Column.FieldName = "SellPrice" Then

@@ -19,7 +19,7 @@ Public Class GridFriends
         ' The row can be Nothing for the handle being drawn, so it is checked first.
         Dim q As UI.UIFriend = Me.View.GetRow(e.RowHandle)
         If q IsNot Nothing Then
-            If q.New Then
+            If q.[New] Then
                 ' Rows with a new message use the skin's critical colour.
                 e.Appearance.ForeColor = CommonColors.GetCriticalColor(UserLookAndFeel.Default)
             End If

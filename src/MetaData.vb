@@ -2,7 +2,7 @@
 ''' Live price list with one entry per Code, filled from socket price messages.
 ''' </summary>
 Public Class MetaData
-    Inherits ComponentModel.BindingList(Of MetaPrice)
+    Inherits BindingList(Of MetaPrice)
     Sub New(ByVal ISynchronize As ComponentModel.ISynchronizeInvoke)
         Me.ISynchronize = ISynchronize
         AddHandler Socket.PriceRecived, AddressOf PriceRecived
@@ -15,14 +15,15 @@ Public Class MetaData
                 Select Case Sock.Command
                     ' AllData carries one price per argument, while Price uses only the first
                     ' argument.
-                    Case DORDERIX.ASMES.CommandType.AllData
-                        For Each Item In Sock.arg
+                    Case HIK.ASMES.CommandType.AllData
+                        For Each Item As String In Sock.arg
                             UpdatePrice(New MetaPrice(Item))
                         Next
-                    Case DORDERIX.ASMES.CommandType.Price
+                    Case HIK.ASMES.CommandType.Price
                         UpdatePrice(New MetaPrice(Sock.arg(0)))
                 End Select
             Catch ex As Exception
+            Finally
                 IsPriceRunning = False
             End Try
         Else

@@ -6,7 +6,7 @@ Public Class MyProvider
     ''' The thread-pool timer first calls Read after 1 second and then every 60 seconds, so Read
     ''' can run off the UI thread.
     ''' </summary>
-    Dim WithEvents timer As New Timer(AddressOf Read, Nothing, 1000, 60000)
+    Dim WithEvents timer As New Timer(Sub(state) Read(), Nothing, 1000, 60000)
 
     Public Sub New(ISynchronize As System.ComponentModel.ISynchronizeInvoke)
         Me.ISynchronize = ISynchronize
@@ -116,7 +116,7 @@ Public Class MyFriends
     ''' <summary>
     ''' Status is polled every 10 seconds, with the first poll after 10 seconds.
     ''' </summary>
-    Dim WithEvents timer As New Timer(AddressOf GetStatus, Nothing, 10000, 10000)
+    Dim WithEvents timer As New Timer(Sub(state) GetStatus(), Nothing, 10000, 10000)
 
     Public Sub New(ISynchronize As System.ComponentModel.ISynchronizeInvoke)
         Me.ISynchronize = ISynchronize
@@ -162,7 +162,7 @@ Public Class MyFriends
 
 
         Using msg As New SocketMessage
-            msg.Command = DORDERIX.ASMES.CommandType.ClientStatus
+            msg.Command = HIK.ASMES.CommandType.ClientStatus
             ' One message carries every ClientId. An empty list sends an empty argument array.
             msg.arg = Me.Select(Function(f As UI.UIFriend) f.ClientId.ToString).ToArray
             msg.SendWithThread()
@@ -172,7 +172,7 @@ Public Class MyFriends
     Public Sub GetStatusForClient(ClientId As Integer)
 
         Using msg As New SocketMessage
-            msg.Command = DORDERIX.ASMES.CommandType.ClientStatus
+            msg.Command = HIK.ASMES.CommandType.ClientStatus
             msg.arg = New String() {ClientId.ToString}
             msg.SendWithThread()
         End Using

@@ -70,7 +70,7 @@ Public Class Program
 
                 If MessageAlert.AlertFormList.Find(Function(f) CType(f.Info.Tag, Trader.UI.UIFriend).Terminal = msg.TerminalNo) IsNot Nothing Then Exit Sub
                 Dim Info As New DevExpress.XtraBars.Alerter.AlertInfo(msg.SenderName, msg.Message & vbNewLine & Now.ToString, "", My.Resources.Email, SOLVETOR.Friends(Index))
-                SOLVETOR.Friends(Index).New = True
+                SOLVETOR.Friends(Index).[New] = True
                 MessageAlert.AutoFormDelay = 5000
                 MessageAlert.Show(ParentForm, Info)
                 Utils.PlaySound(SoundType.NewMessage)

@@ -47,7 +47,7 @@ Public Class Socket
             ' retried: after 10 s, then every 5 s, PingServer calls ReConnect while the link is
             ' down. The callback runs on a thread-pool thread, so ConnectionChanged can arrive off
             ' the UI thread.
-            PingTimer = New Timer(AddressOf PingServer, Nothing, 10000, 5000)
+            PingTimer = New Timer(Sub(state) PingServer(), Nothing, 10000, 5000)
 
 
             If Not Istemci.Baglan() Then

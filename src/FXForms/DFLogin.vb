@@ -178,11 +178,13 @@ Public Class DFLogin
             ElseIf sure <= 0 Then
                 MessageBox.Show("Lisans Süreniz Doldu. Lütfen ALRETEC ile İletişime Geçerek Lisansınızı Yenileyiniz." & vbCrLf & "Tel:+(90)(212) 555 00 00 / GSM:+(90)(533) 555 00 01 " & vbCrLf & "Web:www.vendor.example / Email : info@vendor.example", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Program.Close()
+                Exit Sub
             End If
 
             If Member.Blocked Then
                 MessageBox.Show("Kullanıcınız Pasif Edilmiştir. Lütfen ALRETEC ile iletişime geçiniz." & vbCrLf & "Tel:+(90)(212) 555 00 00 / GSM:+(90)(533) 555 00 01 " & vbCrLf & "Web:www.vendor.example / Email : info@vendor.example", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Program.Close()
+                Exit Sub
             End If
 
             SOLVETOR.RetriveData()

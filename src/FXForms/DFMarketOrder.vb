@@ -149,7 +149,7 @@ Public Class DFMarketOrder
                 BtnBuy.Enabled = BuyEnabled
                 BtnSell.Enabled = SellEnabled
             Else
-                If IsValid(Me) Then
+                If FXExtensions.IsValid(Me) Then
                     Invoke(New MethodInvoker(AddressOf _FormRefresh))
                 End If
             End If

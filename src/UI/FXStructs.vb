@@ -256,7 +256,7 @@ Public Class UIProduct : Implements IDisposable
         ' Only clients whose GroupId matches this product are listed as recipients.
         ret.AddRange(SOLVETOR.Clients.FindAll(Function(f) f.GroupId = Me.GroupId).Select(Function(f) f.ClientId.ToString).ToArray())
         Using f As New SocketMessage
-            f.Command = DORDERIX.ASMES.CommandType.ProductChanged
+            f.Command = HIK.ASMES.CommandType.ProductChanged
             f.arg = ret.ToArray
             f.SendWithThread()
         End Using

@@ -167,7 +167,7 @@ Public Class UIClient
         Param.Add(IIf(IsSell, "1", "0").ToString)
         Param.Add(IIf(IsBlocked, "1", "0").ToString)
         Using Message As SocketMessage = New SocketMessage
-            Message.Command = DORDERIX.ASMES.CommandType.ClientChanged
+            Message.Command = HIK.ASMES.CommandType.ClientChanged
             Message.arg = Param.ToArray
             Message.Send()
         End Using

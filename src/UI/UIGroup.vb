@@ -94,7 +94,7 @@ Public Class UIGroup : Implements IDisposable, INotifyPropertyChanged
         l.Add(IIf(IsActive, "1", "0").ToString)
         l.AddRange(SOLVETOR.Clients.FindAll(Function(f) f.GroupId = Id).Select(Function(l_) l_.ClientId.ToString).ToArray)
         Using CMessage As New SocketMessage
-            CMessage.Command = DORDERIX.ASMES.CommandType.GroupChanged
+            CMessage.Command = HIK.ASMES.CommandType.GroupChanged
             CMessage.arg = l.ToArray
             CMessage.SendWithThread()
         End Using

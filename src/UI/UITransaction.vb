@@ -1,4 +1,4 @@
-Imports Trader.DORDERIX.ASMES
+Imports HIK.ASMES
 Imports System.ComponentModel
 Imports Trader.FXRemote
 
@@ -153,11 +153,11 @@ Public Class UITransaction
 
     Public Shared Function ReciveMetaTicket(ByVal Result As SocketMessage) As Boolean
         Try
-            Dim AccountId As Integer = Result.arg(0).ToNumeric
+            Dim AccountId As Integer = ToNumeric(Result.arg(0))
             Dim Transaction = SOLVETOR.Orders.ToList.Find(Function(f) f.OrderId = AccountId)
             If Transaction Is Nothing Then Return False
-            Dim OrderTn As Integer = Result.arg(1).ToNumeric
-            Dim InstPrice = Result.arg(2).ToNumeric
+            Dim OrderTn As Integer = ToNumeric(Result.arg(1))
+            Dim InstPrice = ToNumeric(Result.arg(2))
             ' For example, an instrument price of 1.2 with factor 1 gives a bid of 1.2. A margin
             ' of 0.003 for this order type and product gives an ask of 1.203.
             Dim BidPrice = InstPrice * Convert.ToDouble(Transaction.FxParity.Factor)

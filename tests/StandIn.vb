@@ -1,0 +1,91 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+
+''' <summary>
+''' Starts stubs/FXServer on a copy of its sample data, on free ports of 127.0.0.1, and points the
+''' program's web service URL at it. Console output is kept, so a test can read an SMS.
+''' </summary>
+Public Class StandIn
+    Implements IDisposable
+
+    Public ReadOnly Process As Process
+    Public ReadOnly Output As New Text.StringBuilder
+    Public ReadOnly DataFile As String
+    Public ReadOnly RelayPort As Integer
+
+    Public Shared ReadOnly Property Root As String
+        Get
+            Dim d = AppDomain.CurrentDomain.BaseDirectory
+            While Not File.Exists(Path.Combine(d, "README.md"))
+                d = Path.GetDirectoryName(d.TrimEnd("/"c))
+            End While
+            Return d
+        End Get
+    End Property
+
+    Public Shared Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim p = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return p
+    End Function
+
+    Public Sub New()
+        Dim exe = Path.Combine(Root, "stubs", "FXServer", "bin", "Debug", "net48", "FXServer.exe")
+        DataFile = Path.Combine(Path.GetTempPath(), "fxserver-" & Guid.NewGuid.ToString("N") & ".xml")
+        RelayPort = FreePort()
+        File.WriteAllText(DataFile, File.ReadAllText(Path.Combine(Root, "stubs", "FXServer", "FXServer.xml")).Replace("<PortNo>8792</PortNo>", "<PortNo>" & RelayPort & "</PortNo>"))
+        Dim http = FreePort()
+        Process = New Process With {.StartInfo = New ProcessStartInfo("mono", """" & exe & """ """ & DataFile & """ --http " & http) With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}}
+        AddHandler Process.OutputDataReceived, Sub(s, e)
+                                                   SyncLock Output
+                                                       Output.AppendLine(e.Data)
+                                                   End SyncLock
+                                               End Sub
+        Process.Start()
+        Process.BeginOutputReadLine()
+        Trader.Settings.Default("Trader_FXRemote_FXData") = "http://127.0.0.1:" & http & "/FXData.asmx"
+        Pump.WaitFor(Function() Text.Contains("relay on"), 20000)
+    End Sub
+
+    Public ReadOnly Property Text As String
+        Get
+            SyncLock Output
+                Return Output.ToString
+            End SyncLock
+        End Get
+    End Property
+
+    ''' <summary>Types a line on the server's console, such as "EURUSD 1.08 1.09".</summary>
+    Public Sub Type(ByVal line As String)
+        Process.StandardInput.WriteLine(line)
+        Process.StandardInput.Flush()
+    End Sub
+
+    ''' <summary>Logs in as BtnLogin_Click does up to the licence check, and sets Program.Member.</summary>
+    Public Shared Function Login(ByVal terminal As String, ByVal password As String) As Trader.FXRemote.FXMember
+        Using remote As New Trader.FXRemote.FXData
+            remote.AuthHeaderValue = Trader.Program.Authentication
+            Dim servers = remote.GETALLDB()
+            Trader.Program.Servers.Clear()
+            Trader.Program.Servers.AddRange(servers)
+            Trader.Program.Setting.ServerID = servers(0).Id
+            Trader.Program.Authentication.DBName = servers(0).DBName
+            remote.AuthHeaderValue = Trader.Program.Authentication
+            Trader.Program.Member = remote.Login(terminal, password)
+            Return Trader.Program.Member
+        End Using
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            Process.Kill()
+        Catch ex As Exception
+        End Try
+        File.Delete(DataFile)
+    End Sub
+End Class
