@@ -219,9 +219,8 @@ Public Class FrmMain
                 Fvck.Show()
             Case "LIVETV"
                 ShowPanel(Nothing, PanelType.FXTV)
-            ' Empty case: the OPENORDERS button opens nothing, so that panel appears only through
-            ' a restored layout.
             Case "OPENORDERS"
+                ShowPanel(Nothing, PanelType.OPENORDERS)
 
         End Select
 

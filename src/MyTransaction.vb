@@ -70,8 +70,8 @@ Public Class MyTransaction : Inherits BindingList(Of UI.UITransaction)
                                 Dim Status As Integer = Utils.ToNumeric(itm.Split(";")(2))
                                 Dim Price As Integer = Utils.ToNumeric(itm.Split(";")(3))
                                 If Not Order Is Nothing Then
-                                    Order.StatusId = Status
                                     Order.Price = Utils.ToNumeric(itm.Split(";")(4))
+                                    Order.StatusId = Status
                                 End If
                             End If
                         Next

@@ -367,8 +367,8 @@ Public Class Socket
 
             Dim t = SOLVETOR.Orders.ToList().Find(Function(f As UI.UITransaction) f.OrderId = orderid)
             If Not t Is Nothing Then
-                t.StatusId = OrderStatusId
                 t.Price = Price
+                t.StatusId = OrderStatusId
             End If
 
         Catch ex As Exception

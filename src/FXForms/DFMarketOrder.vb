@@ -30,8 +30,8 @@ Public Class DFMarketOrder
 
         Next
 
-        ' Picks the combo entry by the product's TDay number, to match how TDay reads it back.
-        CmbVade.SelectedIndex = MProduct.TDay
+        ' Picks the combo entry that shows the product's TDay.
+        CmbVade.SelectedIndex = CmbVade.Properties.Items.IndexOf(IIf(MProduct.TDay = 0, "SPOT", "T" & MProduct.TDay))
 
         TxtAmount.EditValue = Nothing
     End Sub
@@ -61,11 +61,11 @@ Public Class DFMarketOrder
     End Property
 
     ''' <summary>
-    ''' The combo position is used directly as the TDay value in every provider filter.
+    ''' The TDay that the chosen combo entry shows (SPOT is 0, Tn is n).
     ''' </summary>
     ReadOnly Property TDay() As Integer
         Get
-            Return CmbVade.SelectedIndex
+            Return CInt(Val(Replace(Replace(CStr(CmbVade.SelectedItem), "SPOT", "0"), "T", "")))
         End Get
     End Property
 

@@ -278,6 +278,14 @@ Namespace DevExpress.XtraEditors.Repository
                 Return _ds
             End Get
             Set(value As Object)
+                ' A query (an IEnumerable that is no list) is bound as a typed array of its rows.
+                If TypeOf value Is IEnumerable AndAlso Not TypeOf value Is IList AndAlso Not TypeOf value Is IListSource Then
+                    Dim t = value.GetType.GetInterfaces.FirstOrDefault(Function(i) i.IsGenericType AndAlso i.GetGenericTypeDefinition Is GetType(IEnumerable(Of )))
+                    Dim rows = CType(value, IEnumerable).Cast(Of Object).ToArray
+                    Dim a = Array.CreateInstance(If(t Is Nothing, GetType(Object), t.GetGenericArguments(0)), rows.Length)
+                    Array.Copy(rows, a, rows.Length)
+                    value = a
+                End If
                 _ds = value : OnChanged()
             End Set
         End Property
