@@ -31,7 +31,7 @@ Public Class ChatForm
         Me.Grid.DataSource = Data
         SOLVETOR.Friends.GetStatusForClient(Me.ChatFriend.ClientId)
         ChatFriend.[New] = False
-        View.Format("SenderData", FormatType.DateTime, "G")
+        View.Format("SendDate", FormatType.DateTime, "G")
         View.Columns("SendDate").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Far
         View.Columns("SendDate").AppearanceCell.ForeColor = SkinColor(CommonColors.DisabledText)
         View.Columns("SenderName").AppearanceCell.ForeColor = SkinColor(CommonColors.DisabledText)

@@ -100,6 +100,7 @@ Public Class DFSimpleForm
         Using o As New DevExpress.Utils.WaitDialogForm
             o.Caption = "Fiyat Sunucusuna Bağlanıyor..."
             Socket.Connect()
+            Program.ParentForm = Me
             ' The member id is padded to four digits, for example 42 becomes "0042".
             Me.Text = Program.Server.Provider & "-" & "[" & Program.Member.CompanyName & "(" & Program.Member.Id.ToString("0000") & ")" & "]"
             Using m As New SocketMessage

@@ -39,6 +39,7 @@ Public Enum PanelType
     PANO
     FXTV
     OPENORDERS
+    MUSTERILER
 End Enum
 
 Public Enum SoundType

@@ -29,6 +29,7 @@ Partial Class FrmMain
         Me.BarButtonItem6 = New DevExpress.XtraBars.BarButtonItem()
         Me.p_ClientGrupları = New DevExpress.XtraBars.BarButtonItem()
         Me.p_ClientListesi = New DevExpress.XtraBars.BarButtonItem()
+        Me.p_Musteriler = New DevExpress.XtraBars.BarButtonItem()
         Me.p_FiyatTanimla = New DevExpress.XtraBars.BarButtonItem()
         Me.BtnPozitions = New DevExpress.XtraBars.BarButtonItem()
         Me.p_BakiyeListesi = New DevExpress.XtraBars.BarButtonItem()
@@ -98,9 +99,9 @@ Partial Class FrmMain
         '
         Me.RibbonControl.AllowCustomization = True
         Me.RibbonControl.ExpandCollapseItem.Id = 0
-        Me.RibbonControl.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.RibbonControl.ExpandCollapseItem, Me.RGBSkin, Me.pPariteler, Me.BarButtonItem1, Me.BarButtonItem2, Me.BarButtonItem6, Me.p_ClientGrupları, Me.p_ClientListesi, Me.p_FiyatTanimla, Me.BtnPozitions, Me.p_BakiyeListesi, Me.BarStaticItem1, Me.LblTerminalNo, Me.BarStaticItem3, Me.LblProvider, Me.BarStaticItem5, Me.BarStaticItem7, Me.LblStatus, Me.BarStaticItem2, Me.LblCompany, Me.BarStaticItem4, Me.LblNickName, Me.BarButtonItem12, Me.BarStaticItem6, Me.LblMemberId, Me.TGTrade, Me.BarButtonItem4, Me.p_PanoEkranı, Me.p_OfflineEmir, Me.BarButtonItem13, Me.lblDate, Me.p_PanoFiyatTanimlama, Me.p_Pariteler, Me.LblLicText, Me.BarStaticItem8, Me.BarButtonItem17, Me.LblServer, Me.BarStaticItem9, Me.p_OpenOrders, Me.BarButtonItem5})
+        Me.RibbonControl.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.RibbonControl.ExpandCollapseItem, Me.RGBSkin, Me.pPariteler, Me.BarButtonItem1, Me.BarButtonItem2, Me.BarButtonItem6, Me.p_ClientGrupları, Me.p_ClientListesi, Me.p_FiyatTanimla, Me.BtnPozitions, Me.p_BakiyeListesi, Me.BarStaticItem1, Me.LblTerminalNo, Me.BarStaticItem3, Me.LblProvider, Me.BarStaticItem5, Me.BarStaticItem7, Me.LblStatus, Me.BarStaticItem2, Me.LblCompany, Me.BarStaticItem4, Me.LblNickName, Me.BarButtonItem12, Me.BarStaticItem6, Me.LblMemberId, Me.TGTrade, Me.BarButtonItem4, Me.p_PanoEkranı, Me.p_OfflineEmir, Me.BarButtonItem13, Me.lblDate, Me.p_PanoFiyatTanimlama, Me.p_Pariteler, Me.LblLicText, Me.BarStaticItem8, Me.BarButtonItem17, Me.LblServer, Me.BarStaticItem9, Me.p_OpenOrders, Me.BarButtonItem5, Me.p_Musteriler})
         Me.RibbonControl.Location = New System.Drawing.Point(0, 0)
-        Me.RibbonControl.MaxItemId = 100
+        Me.RibbonControl.MaxItemId = 101
         Me.RibbonControl.Name = "RibbonControl"
         Me.RibbonControl.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.FXTraderRibbonPage})
         Me.RibbonControl.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemSpinEdit1, Me.RepositoryItemDuration1, Me.RepositoryItemToggleSwitch1, Me.RepositoryItemToggleSwitch2, Me.RepositoryItemToggleSwitch3, Me.RepositoryItemToggleSwitch4, Me.RepositoryItemToggleSwitch5, Me.ChkTrade})
@@ -177,6 +178,14 @@ Partial Class FrmMain
         Me.p_ClientListesi.Name = "p_ClientListesi"
         Me.p_ClientListesi.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.[Large]
         Me.p_ClientListesi.Tag = "CLIENTS"
+        '
+        'p_Musteriler
+        '
+        Me.p_Musteriler.Caption = "Müşteri Listesi"
+        Me.p_Musteriler.Id = 100
+        Me.p_Musteriler.Name = "p_Musteriler"
+        Me.p_Musteriler.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText
+        Me.p_Musteriler.Tag = "CUSTOMERS"
         '
         'p_FiyatTanimla
         '
@@ -469,6 +478,7 @@ Partial Class FrmMain
         'RibbonPageGroup2
         '
         Me.RibbonPageGroup2.ItemLinks.Add(Me.p_ClientListesi)
+        Me.RibbonPageGroup2.ItemLinks.Add(Me.p_Musteriler)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.p_OpenOrders)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.BtnPozitions)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.p_PanoEkranı)
@@ -669,6 +679,7 @@ Partial Class FrmMain
     Friend WithEvents BarButtonItem6 As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents p_ClientGrupları As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents p_ClientListesi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents p_Musteriler As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents p_FiyatTanimla As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents BtnPozitions As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents p_BakiyeListesi As DevExpress.XtraBars.BarButtonItem

@@ -81,6 +81,7 @@ Public Class FrmMain
             p_BakiyeListesi.Visibility = _IsProvider
             p_ClientGrupları.Visibility = _IsProvider
             p_ClientListesi.Visibility = _IsProvider
+            p_Musteriler.Visibility = _IsProvider
             p_FiyatTanimla.Visibility = _IsProvider
             p_OfflineEmir.Visibility = _IsProvider
             p_PanoEkranı.Visibility = _IsProvider
@@ -177,6 +178,8 @@ Public Class FrmMain
 
                 ShowPanel(Nothing, PanelType.CLIENTS)
 
+            Case "CUSTOMERS"
+                ShowPanel(Nothing, PanelType.MUSTERILER)
 
             Case "GROUPS"
 
@@ -369,6 +372,13 @@ Public Class FrmMain
                 Grid.Datasource = SOLVETOR.Clients
                 Panel.Controls.Add(Grid)
                 Grid.NullText = "Henüz Tanımlı Clientınız Yok."
+            Case PanelType.MUSTERILER
+                Dim Grid As New GridCustomer
+                Grid.LayoutName = Type.ToString
+                Grid.AllowMenu = True
+                Grid.Dock = DockStyle.Fill
+                Grid.Datasource = SOLVETOR.Customers
+                Panel.Controls.Add(Grid)
             Case PanelType.MESSENGER
 
                 Dim Grid As New GridFriends

@@ -307,8 +307,7 @@ Public Class Socket
                     p.SellLimit = SellLimit
                 Next
             ElseIf Mode = "R" Then
-                SOLVETOR.Providers.ToList().RemoveAll(Function(f As UI.UIProvider) f.ProviderId = ProviderId)
-                SOLVETOR.Providers.Clear()
+                SOLVETOR.Providers.FastRemoveAll(Function(f As UI.UIProvider) f.ProviderId = ProviderId)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -69,7 +69,8 @@ Public Class DFClientSearch
 
                 SOLVETOR.Clients.Add(uic)
                 SOLVETOR.Friends.Add(New UIFriend() With {.ClientId = uic.ClientId, .CompanyName = Member.CompanyName, .Mobile = Member.Mobile, .NickName = Member.NickName, .Terminal = Member.Terminal})
-
+            Else
+                e.Handled = True
             End If
         End If
     End Sub

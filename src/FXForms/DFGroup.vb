@@ -46,5 +46,8 @@ Public Class DFGroup
         End With
     End Sub
 
+    Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click
+        Me.Close()
+    End Sub
 End Class
 End Namespace

@@ -88,5 +88,9 @@ Public Class DILocalOrder
 
         End Using
     End Sub
+
+    Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click
+        Me.Close()
+    End Sub
 End Class
 End Namespace

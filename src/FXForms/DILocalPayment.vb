@@ -78,5 +78,9 @@ Public Class DILocalPayment
             End If
         End Using
     End Sub
+
+    Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click
+        Me.Close()
+    End Sub
 End Class
 End Namespace

@@ -278,6 +278,9 @@ Namespace DevExpress.XtraEditors.Repository
                 Return _ds
             End Get
             Set(value As Object)
+                ' A query (as the forms pass) is read once into a list of its own item type.
+                Dim t = If(TypeOf value Is IList OrElse TypeOf value Is IListSource OrElse value Is Nothing, Nothing, value.GetType.GetInterfaces.FirstOrDefault(Function(i) i.IsGenericType AndAlso i.GetGenericTypeDefinition Is GetType(IEnumerable(Of ))))
+                If t IsNot Nothing Then value = Activator.CreateInstance(GetType(List(Of )).MakeGenericType(t.GetGenericArguments), value)
                 _ds = value : OnChanged()
             End Set
         End Property
