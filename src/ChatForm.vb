@@ -131,6 +131,8 @@ Public Class ChatForm
 
     Sub FormClose() Handles Me.FormClosed
         ChatFriend.Dispose()
+        ' Clearing the WithEvents field stops the shared friend's StatusChanged reaching this form.
+        ChatFriend = Nothing
         Data.Dispose()
         ' Without this, Socket would keep calling ReciveMessageStatus on the disposed form.
         RemoveHandler Socket.MessageWriting, AddressOf Me.ReciveMessageStatus

@@ -2,6 +2,9 @@ Imports System.Reflection
 Imports Trader
 Imports Trader.FXForms
 
+' The program keeps its state in shared members (Program, SOLVETOR, Socket), so tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives the program's own grids and dialogs as a user does: starts behind the licence check,
 ''' raises a grid's popup item as its Handles clause does, and works a modal dialog from a timer
@@ -96,7 +99,6 @@ Public Class RawMember
     End Sub
 End Class
 
-<Collection("Trader")>
 Public Class ProviderTests
 
     <Fact>
@@ -214,16 +216,17 @@ Public Class ProviderTests
             Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.Count > 0))
             Dim g As New GridPano With {.AllowMenu = True, .Datasource = SOLVETOR.MyBoard}
             Using Host(g)
+                Dim cancelled As Boolean
                 OnShown(Of DFPano)(Sub(f)
                                        f.CmbParite.Text = "USDTRY" : f.TxtCode.Text = "USD" : f.TxtDescription.Text = "Dolar"
                                        f.TxtFactor.Text = "1" : f.TxtAFormul.Text = "0.05" : f.TxtSFormul.Text = "0.07"
                                        f.SimpleButton1.PerformClick()
                                        Assert.True(f.Visible)
                                        f.SimpleButton2.PerformClick()
-                                       cancelled = f.DialogResult = DialogResult.Cancel
-                                       f.DialogResult = DialogResult.Cancel
+                                       Application.DoEvents()
+                                       cancelled = Not f.Visible
+                                       If Not cancelled Then f.DialogResult = DialogResult.Cancel
                                    End Sub)
-                Dim cancelled As Boolean
                 Menu(g, "BtnAdd")
                 Assert.True(cancelled)
                 Assert.StartsWith("USDTRY;USD;Dolar;1;", IO.File.ReadAllText("Display.dat"))
@@ -248,10 +251,10 @@ Public Class ProviderTests
     <Fact>
     Public Sub CustomersJob()
         Using s = Begin()
-            Dim m As New FrmMain
+            Dim m As New FrmMain ' not shown nor closed: closing it closes the program
             GetType(FrmMain).GetMethod("MenuSelect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {m, New DevExpress.XtraBars.ItemClickEventArgs(m.p_Musteriler, Nothing)})
             Dim g As GridCustomer = m.DockManager1.Panels.Cast(Of DevExpress.XtraBars.Docking.DockPanel).Single.Controls.OfType(Of GridCustomer).Single
-            Using m
+            Using g.FindForm
                 Assert.Equal(1, g.View.RowCount)
 
                 OnShown(Of DFCustomer)(Sub(f)
