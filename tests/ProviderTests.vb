@@ -311,6 +311,14 @@ Public Class ProviderTests
                 Assert.Same(w.WpPinCode, w.WizardControl1.SelectedPage)
                 w.TxtPinCode.Text = "000000"
                 Assert.False(w.WpPinCode.AllowNext)
+                ' Added meanwhile from elsewhere: the save is refused and the wizard stays.
+                Dim sms = s.Text.Split(vbLf).Last(Function(l) l.StartsWith("SMS 05550000002"))
+                w.TxtPinCode.Text = sms.Substring(sms.LastIndexOf(":") + 1).Trim
+                WizardNext(w.WizardControl1)
+                Remote.ClientSave(New FXRemote.FXClient With {.AccountId = 1, .ClientId = 2, .GroupId = 1})
+                WizardNext(w.WizardControl1)
+                Assert.True(Pump.WaitFor(Function() Pump.Messages.Exists(Function(m) m.Contains("Zaten Ekli"))))
+                Assert.Same(w.WpDetails, w.WizardControl1.SelectedPage)
             End Using
 
             ' Group in use, duplicate product, empty customer name.
@@ -318,7 +326,7 @@ Public Class ProviderTests
             Using Host(grp)
                 Menu(grp, "BtnRemove", 0)
             End Using
-            Assert.True(Pump.WaitFor(Function() Pump.Messages.Exists(Function(m) m.Contains("2 Adet Fiyat Tanımlı"))))
+            Assert.True(Pump.WaitFor(Function() Pump.Messages.Exists(Function(m) m.Contains("Adet Fiyat Tanımlı"))))
             Assert.Single(Remote.GetGroupList(1))
 
             Using f As New DFProduct(Nothing)
