@@ -345,4 +345,25 @@ Public Class ProviderTests
             Assert.Single(Remote.GetCustomerList(1))
         End Using
     End Sub
+    <Fact>
+    Public Sub GroupRemovalReachesOnlyThatProvidersQuotes()
+        Using s As New StandIn
+            ' A second provider with a group and a product for the sample trader.
+            StandIn.Login("5001", "1234")
+            Dim p2 = Remote.CreateAccount(New FXRemote.FXMember With {.CompanyName = "İkinci FX", .Provider = True})
+            Dim g2 = Remote.GroupSave(New FXRemote.FXGroup With {.AccountId = p2.Id, .Code = "G2", .IsActive = True})
+            Remote.ProductSave(New FXRemote.FXProduct With {.AccountId = p2.Id, .GroupId = g2.Id, .ParityId = 2, .IsActive = True})
+            Remote.ClientSave(New FXRemote.FXClient With {.AccountId = p2.Id, .ClientId = 2, .GroupId = g2.Id, .IsBuy = True, .IsSell = True})
+
+            StandIn.Login("5002", "5678")
+            SOLVETOR.RetriveData()
+            Socket.Connect()
+            Assert.Equal({1, p2.Id}, SOLVETOR.Providers.Select(Function(p) p.ProviderId).Distinct.OrderBy(Function(x) x).ToArray)
+            Using provider As New RawMember(s, 1)
+                provider.Send(HIK.ASMES.CommandType.GroupChanged, "R|1|0|0|0|2")
+                Assert.True(Pump.WaitFor(Function() Not SOLVETOR.Providers.ToList.Exists(Function(p) p.ProviderId = 1)))
+            End Using
+            Assert.True(SOLVETOR.Providers.ToList.Exists(Function(p) p.ProviderId = p2.Id))
+        End Using
+    End Sub
 End Class
