@@ -278,14 +278,9 @@ Namespace DevExpress.XtraEditors.Repository
                 Return _ds
             End Get
             Set(value As Object)
-                ' A query (an IEnumerable that is no list) is bound as a typed array of its rows.
-                If TypeOf value Is IEnumerable AndAlso Not TypeOf value Is IList AndAlso Not TypeOf value Is IListSource Then
-                    Dim t = value.GetType.GetInterfaces.FirstOrDefault(Function(i) i.IsGenericType AndAlso i.GetGenericTypeDefinition Is GetType(IEnumerable(Of )))
-                    Dim rows = CType(value, IEnumerable).Cast(Of Object).ToArray
-                    Dim a = Array.CreateInstance(If(t Is Nothing, GetType(Object), t.GetGenericArguments(0)), rows.Length)
-                    Array.Copy(rows, a, rows.Length)
-                    value = a
-                End If
+                ' A query (as the forms pass) is read once into a list of its own item type.
+                Dim t = If(TypeOf value Is IList OrElse TypeOf value Is IListSource OrElse value Is Nothing, Nothing, value.GetType.GetInterfaces.FirstOrDefault(Function(i) i.IsGenericType AndAlso i.GetGenericTypeDefinition Is GetType(IEnumerable(Of ))))
+                If t IsNot Nothing Then value = Activator.CreateInstance(GetType(List(Of )).MakeGenericType(t.GetGenericArguments), value)
                 _ds = value : OnChanged()
             End Set
         End Property
