@@ -44,4 +44,14 @@ Public Class Pump
             Return Messages.LastOrDefault
         End SyncLock
     End Function
+
+    ''' <summary>Clicks a bar or ribbon item as its link on screen does.</summary>
+    Public Shared Sub Click(ByVal item As Object)
+        item.GetType.GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {Nothing})
+    End Sub
+
+    ''' <summary>Raises Validated on a control, as leaving it does.</summary>
+    Public Shared Sub Leave(ByVal c As Control)
+        GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
 End Class

@@ -10,10 +10,11 @@ Imports System.Net.Sockets
 Public Class StandIn
     Implements IDisposable
 
-    Public ReadOnly Process As Process
+    Public Process As Process
     Public ReadOnly Output As New Text.StringBuilder
     Public ReadOnly DataFile As String
     Public ReadOnly RelayPort As Integer
+    Private ReadOnly HttpPort As Integer
 
     Public Shared ReadOnly Property Root As String
         Get
@@ -34,11 +35,23 @@ Public Class StandIn
     End Function
 
     Public Sub New()
-        Dim exe = Path.Combine(Root, "stubs", "FXServer", "bin", "Debug", "net48", "FXServer.exe")
         DataFile = Path.Combine(Path.GetTempPath(), "fxserver-" & Guid.NewGuid.ToString("N") & ".xml")
         RelayPort = FreePort()
         File.WriteAllText(DataFile, File.ReadAllText(Path.Combine(Root, "stubs", "FXServer", "FXServer.xml")).Replace("<PortNo>8792</PortNo>", "<PortNo>" & RelayPort & "</PortNo>"))
-        Dim http = FreePort()
+        HttpPort = FreePort()
+        Start()
+    End Sub
+
+    ''' <summary>Starts the server again, after its process was killed, on the same data file and ports.</summary>
+    Public Sub Restart()
+        Process.WaitForExit()
+        Start()
+    End Sub
+
+    Private Sub Start()
+        Dim exe = Path.Combine(Root, "stubs", "FXServer", "bin", "Debug", "net48", "FXServer.exe")
+        Dim http = HttpPort
+        Dim mark = Text.Length
         Process = New Process With {.StartInfo = New ProcessStartInfo("mono", """" & exe & """ """ & DataFile & """ --http " & http) With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}}
         AddHandler Process.OutputDataReceived, Sub(s, e)
@@ -49,7 +62,7 @@ Public Class StandIn
         Process.Start()
         Process.BeginOutputReadLine()
         Trader.Settings.Default("Trader_FXRemote_FXData") = "http://127.0.0.1:" & http & "/FXData.asmx"
-        Pump.WaitFor(Function() Text.Contains("relay on"), 20000)
+        Pump.WaitFor(Function() Text.IndexOf("relay on", mark) >= 0, 20000)
     End Sub
 
     Public ReadOnly Property Text As String

@@ -1,0 +1,115 @@
+Imports HIK.ASMES
+Imports HIK.ASMES.IstemciTarafi
+Imports Trader
+
+''' <summary>The socket link's jobs (issue 5) against the stand-in relay.</summary>
+<Collection("Program")>
+Public Class SocketTests
+    ''' <summary>Logs the trader in behind the licence check, as BtnLogin_Click goes on, and connects Socket.</summary>
+    Private Shared Function Connect() As FXRemote.FXMember
+        Dim m = StandIn.Login("5002", "5678")
+        SOLVETOR.RetriveData()
+        Socket.Connect()
+        Pump.WaitFor(Function() Socket.IsConnected)
+        Return m
+    End Function
+
+    ''' <summary>A raw client of the relay, bound to a member id; keeps what it receives.</summary>
+    Private Shared Function Client(ByVal s As StandIn, ByVal memberId As Integer, ByVal got As List(Of String)) As ASMESIstemcisi
+        Dim c As New ASMESIstemcisi("127.0.0.1", s.RelayPort, Program.SocketKey)
+        AddHandler c.YeniMesajAlindi, Sub(e)
+                                           SyncLock got
+                                               got.Add(e.Mesaj)
+                                           End SyncLock
+                                       End Sub
+        c.Baglan()
+        c.MesajGonder("{" & CInt(CommandType.Ping) & "}" & memberId)
+        Return c
+    End Function
+
+    Private Shared Function Cmd(ByVal c As CommandType) As String
+        Return "{" & CInt(c) & "}"
+    End Function
+
+    <Fact>
+    Public Sub MainWindowShowsTheLinkComeAndGo()
+        Using s As New StandIn
+            StandIn.Login("5002", "5678")
+            SOLVETOR.RetriveData()
+            Dim f As New FrmMain
+            f.Show()
+            Assert.True(Pump.WaitFor(Function() f.LblStatus.Caption = "Connected"))
+            s.Process.Kill()
+            Assert.True(Pump.WaitFor(Function() f.LblStatus.Caption = "Disconnected", 15000))
+            s.Restart()
+            Assert.True(Pump.WaitFor(Function() f.LblStatus.Caption = "Connected", 15000))
+            Socket.Close()
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TypedPricesReachParitiesAndQuotesEachTime()
+        Using s As New StandIn
+            Connect()
+            Dim parity = SOLVETOR.Parities.ToList.Find(Function(p) p.MetaCode = "EURUSD")
+            Dim quote = SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1)
+            For Each bid In {1.086D, 1.087D}
+                s.Type("EURUSD " & bid.ToString(Globalization.CultureInfo.InvariantCulture) & " 1.09")
+                Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.ToList.Exists(Function(m) m.Code = "EURUSD" And m.Buy = bid)))
+                Assert.True(Pump.WaitFor(Function() parity.Buy = bid))
+                Assert.True(Pump.WaitFor(Function() quote.Buy = bid + quote.BuyMarj))
+            Next
+            Socket.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SecondSessionEndsTheFirst()
+        Using s As New StandIn
+            Dim m = Connect()
+            Dim got As New List(Of String)
+            Using other = Client(s, m.Id, got)
+                other.MesajGonder(Cmd(CommandType.Terminate) & m.Id)
+                Assert.True(Pump.WaitFor(Function() Pump.Messages.Exists(Function(t) t.StartsWith("Başka Bir Bilgisayardan(IP Adresi:127.0.0.1)"))))
+                Assert.Empty(got)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProviderProductChangeReachesTheTrader()
+        Using s As New StandIn
+            Dim m = Connect()
+            Dim quote = SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1)
+            Using provider = Client(s, 1, New List(Of String))
+                provider.MesajGonder(Cmd(CommandType.ProductChanged) & "U|1|0.0009|0.0008|1|" & m.Id)
+                Assert.True(Pump.WaitFor(Function() quote.BuyMarj = 0.0009D And quote.SellMarj = 0.0008D))
+            End Using
+            Socket.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RelayRewritesOrderAndResponse()
+        Using s As New StandIn
+            Dim trader As New List(Of String), provider As New List(Of String)
+            Using t = Client(s, 2, trader), p = Client(s, 1, provider)
+                t.MesajGonder(Cmd(CommandType.Order) & "101010|2|1|0|0|1|1000|x")
+                Assert.True(Pump.WaitFor(Function() provider.Contains(Cmd(CommandType.Order) & "101010|2|0|0|1|1000|x|127.0.0.1")))
+                p.MesajGonder(Cmd(CommandType.OrderResponse) & "2|101010|7|" & CInt(OrderCode.Accept) & "|1.0855|1")
+                Assert.True(Pump.WaitFor(Function() trader.Contains(Cmd(CommandType.OrderResponse) & "101010|7|" & CInt(OrderCode.Accept) & "|1.0855|1")))
+                p.BaglantiyiKes()
+                Pump.WaitFor(Function() False, 300)
+                t.MesajGonder(Cmd(CommandType.Order) & "101011|2|1|0|0|1|1000|x")
+                Assert.True(Pump.WaitFor(Function() trader.Contains(Cmd(CommandType.OrderResponse) & "101011|0|" & CInt(OrderCode.Offline) & "|0")))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EmptyOrBarLedArgumentsParse()
+        Assert.Equal({""}, New SocketMessage("{7}").arg)
+        Assert.Equal({"|b"}, New SocketMessage("{12}|b").arg)
+    End Sub
+End Class
