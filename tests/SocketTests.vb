@@ -14,8 +14,8 @@ Public Class SocketTests
         Return m
     End Function
 
-    ''' <summary>A raw client of the relay, bound to a member id; keeps what it receives.</summary>
-    Private Shared Function Client(ByVal s As StandIn, ByVal memberId As Integer, ByVal got As List(Of String)) As ASMESIstemcisi
+    ''' <summary>A raw client of the relay, bound to a member id once the relay has these members online; keeps what it receives.</summary>
+    Private Shared Function Client(ByVal s As StandIn, ByVal memberId As Integer, ByVal got As List(Of String), ByVal ParamArray online() As Integer) As ASMESIstemcisi
         Dim c As New ASMESIstemcisi("127.0.0.1", s.RelayPort, Program.SocketKey)
         AddHandler c.YeniMesajAlindi, Sub(e)
                                            SyncLock got
@@ -23,7 +23,10 @@ Public Class SocketTests
                                            End SyncLock
                                        End Sub
         c.Baglan()
-        c.MesajGonder("{" & CInt(CommandType.Ping) & "}" & memberId)
+        c.MesajGonder(Cmd(CommandType.Ping) & memberId)
+        Dim ids = online.Concat({memberId})
+        c.MesajGonder(Cmd(CommandType.ClientStatus) & String.Join("|", ids))
+        Pump.WaitFor(Function() got.ToList.Contains(Cmd(CommandType.ClientResponse) & String.Join("|", ids.Select(Function(i) i & ":1"))))
         Return c
     End Function
 
@@ -72,7 +75,7 @@ Public Class SocketTests
             Using other = Client(s, m.Id, got)
                 other.MesajGonder(Cmd(CommandType.Terminate) & m.Id)
                 Assert.True(Pump.WaitFor(Function() Pump.Messages.Exists(Function(t) t.StartsWith("Başka Bir Bilgisayardan(IP Adresi:127.0.0.1)"))))
-                Assert.Empty(got)
+                Assert.DoesNotContain(got, Function(t) t.StartsWith(Cmd(CommandType.Terminate)))
             End Using
         End Using
     End Sub
@@ -82,7 +85,7 @@ Public Class SocketTests
         Using s As New StandIn
             Dim m = Connect()
             Dim quote = SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1)
-            Using provider = Client(s, 1, New List(Of String))
+            Using provider = Client(s, 1, New List(Of String), m.Id)
                 provider.MesajGonder(Cmd(CommandType.ProductChanged) & "U|1|0.0009|0.0008|1|" & m.Id)
                 Assert.True(Pump.WaitFor(Function() quote.BuyMarj = 0.0009D And quote.SellMarj = 0.0008D))
             End Using
@@ -94,7 +97,7 @@ Public Class SocketTests
     Public Sub RelayRewritesOrderAndResponse()
         Using s As New StandIn
             Dim trader As New List(Of String), provider As New List(Of String)
-            Using t = Client(s, 2, trader), p = Client(s, 1, provider)
+            Using p = Client(s, 1, provider), t = Client(s, 2, trader, 1)
                 t.MesajGonder(Cmd(CommandType.Order) & "101010|2|1|0|0|1|1000|x")
                 Assert.True(Pump.WaitFor(Function() provider.Contains(Cmd(CommandType.Order) & "101010|2|0|0|1|1000|x|127.0.0.1")))
                 p.MesajGonder(Cmd(CommandType.OrderResponse) & "2|101010|7|" & CInt(OrderCode.Accept) & "|1.0855|1")
