@@ -54,4 +54,13 @@ Public Class Pump
     Public Shared Sub Leave(ByVal c As Control)
         GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
+
+    ''' <summary>
+    ''' Waits until SOLVETOR.Meta has finished applying the price message it is on: MetaData drops
+    ''' a message that arrives meanwhile, as a feed's overlapping tick.
+    ''' </summary>
+    Public Shared Sub WaitForPrices()
+        Dim f = GetType(Trader.MetaData).GetField("IsPriceRunning", BindingFlags.NonPublic Or BindingFlags.Instance)
+        WaitFor(Function() Not CBool(f.GetValue(Trader.SOLVETOR.Meta)))
+    End Sub
 End Class

@@ -58,6 +58,7 @@ Public Class SocketTests
             Dim parity = SOLVETOR.Parities.ToList.Find(Function(p) p.MetaCode = "EURUSD")
             Dim quote = SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1)
             For Each bid In {1.086D, 1.087D}
+                Pump.WaitForPrices()
                 s.Type("EURUSD " & bid.ToString(Globalization.CultureInfo.InvariantCulture) & " 1.09")
                 Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.ToList.Exists(Function(m) m.Code = "EURUSD" And m.Buy = bid)))
                 Assert.True(Pump.WaitFor(Function() parity.Buy = bid))

@@ -100,5 +100,8 @@ Public Class StandIn
         Catch ex As Exception
         End Try
         File.Delete(DataFile)
+        ' Program.Close and Terminate end the program's process; the next test starts as a new
+        ' process would, with Socket not closed.
+        GetType(Trader.Socket).GetField("_Close", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, False)
     End Sub
 End Class

@@ -27,8 +27,10 @@ Public Class StartTests
         Dim meta = SOLVETOR.Meta
         Receive("{4}TESTCODE;1.5;1.6;2026-01-01 10:00:00")
         Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.ToList.Exists(Function(p) p.Code = "TESTCODE")))
+        Pump.WaitForPrices()
         Receive("{3}TESTCODE;1.7;1.8;2026-01-01 10:00:01")
         Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.ToList.Find(Function(p) p.Code = "TESTCODE").Buy = 1.7D))
+        Pump.WaitForPrices()
         Receive("{3}TESTCODE;1.9;2.0;2026-01-01 10:00:02")
         Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.ToList.Find(Function(p) p.Code = "TESTCODE").Buy = 1.9D))
     End Sub
