@@ -28,7 +28,7 @@ Namespace FXForms
                     Case "Şehir" : TxtCity = t
                     Case "Cep Tel" : TxtMobile = t
                     Case "Telefon" : TxtPhone = t
-                    Case "Şifre" : TxtPassword = t : t.Properties.PasswordChar = "*"c
+                    Case "Şifre" : TxtPassword = t : t.Properties.UseSystemPasswordChar = True
                 End Select
                 y += 32
             Next
