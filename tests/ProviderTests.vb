@@ -2,9 +2,6 @@ Imports System.Reflection
 Imports Trader
 Imports Trader.FXForms
 
-' The program keeps its state in shared members (Program, SOLVETOR, Socket), so tests run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Drives the program's own grids and dialogs as a user does: starts behind the licence check,
 ''' raises a grid's popup item as its Handles clause does, and works a modal dialog from a timer
