@@ -1,6 +1,7 @@
 ' Stands in for the DevExpress 14.1 bars, ribbon, popup menus, radial menu, alerts and
 ' navigation controls (XtraBars). Items are components raising ItemClick with the item; the
-' ribbon and status bar show them on a ToolStrip, popup menus on a ContextMenuStrip.
+' ribbon and status bar show them on a ToolStrip, popup menus on a ContextMenuStrip; the skin gallery
+' is a drop-down of skin names that sets UserLookAndFeel.Default.SkinName.
 Imports System.ComponentModel
 Imports DevExpress.Utils
 
@@ -148,8 +149,33 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
     End Class
 
+    ''' <summary>The skin gallery: a drop-down of the skin names SkinHelper.InitSkinGallery puts in it;
+    ''' choosing one sets UserLookAndFeel.Default.SkinName.</summary>
     Public Class RibbonGalleryBarItem
         Inherits BarItem
+        Public ReadOnly Property SkinNames As New List(Of String)
+
+        Friend Overrides Function CreateLink() As ToolStripItem
+            Dim b As New ToolStripDropDownButton
+            Dim sync As EventHandler = Sub()
+                                           b.Text = "Skin: " & DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName
+                                           b.Visible = Visibility <> BarItemVisibility.Never
+                                       End Sub
+            sync(Me, EventArgs.Empty)
+            AddHandler Changed, sync
+            AddHandler DevExpress.LookAndFeel.UserLookAndFeel.Default.StyleChanged, sync
+            AddHandler b.DropDownOpening, Sub()
+                                              b.DropDownItems.Clear()
+                                              For Each n In SkinNames
+                                                  Dim name = n
+                                                  Dim m As New ToolStripMenuItem(name) With {.Checked = name = DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName}
+                                                  AddHandler m.Click, Sub() DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName = name
+                                                  b.DropDownItems.Add(m)
+                                              Next
+                                          End Sub
+            b.DropDownItems.Add("")
+            Return b
+        End Function
     End Class
 
     Public Class BarToggleSwitchItem
@@ -277,8 +303,11 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
         Public ReadOnly Property ItemLinks As New BarItemLinkCollection
 
+        Private _shown As ContextMenuStrip
+
         Public Sub ShowPopup(ByVal p As Point)
             Dim menu As New ContextMenuStrip
+            _shown = menu
             For Each l In LinksPersistInfo
                 If l.Item Is Nothing Then Continue For
                 If l.BeginGroup AndAlso menu.Items.Count > 0 Then menu.Items.Add(New ToolStripSeparator)
@@ -309,9 +338,16 @@ End Namespace
 
 Namespace DevExpress.XtraBars.Helpers
     Public Class SkinHelper
+        Public Shared ReadOnly SkinNames As String() = {"DevExpress Style", "DevExpress Dark Style", "Office 2013", "Office 2010 Blue", "Office 2010 Black", "Black", "Blue", "Caramel", "Lilian", "Money Twins", "Seven Classic", "Metropolis", "VS2010"}
+
         Public Shared Sub InitSkinGallery(ByVal item As Object, Optional ByVal useDefaultCustomization As Boolean = False)
+            InitSkinGallery(item, useDefaultCustomization, True)
         End Sub
         Public Shared Sub InitSkinGallery(ByVal item As Object, ByVal useDefaultCustomization As Boolean, ByVal useSkinCaptions As Boolean)
+            Dim g = TryCast(item, RibbonGalleryBarItem)
+            If g Is Nothing Then Exit Sub
+            g.SkinNames.Clear()
+            g.SkinNames.AddRange(SkinNames)
         End Sub
     End Class
 End Namespace

@@ -1,7 +1,8 @@
 ' Stands in for the DevExpress 14.1 grid (XtraGrid): GridControl hosting a DataGridView in
 ' virtual mode, GridView with columns made from the bound list's item properties, display
-' formats, ActiveFilterString (System.Data expression syntax), focus, row values, events and a
-' column layout file.
+' formats, ActiveFilterString (System.Data expression syntax), sorting, grouping (rows sorted by the
+' group column, shown first, its value written on the first row of each group), format conditions
+' (cell colours), focus, row values, events and a column layout file.
 Imports System.ComponentModel
 Imports System.Xml.Linq
 Imports DevExpress.Utils
@@ -140,8 +141,26 @@ Namespace DevExpress.XtraGrid.Columns
         Public ReadOnly Property AppearanceHeader As New AppearanceObject
         Public Property MinWidth As Integer
         Public Property MaxWidth As Integer
+        Private _sortOrder As DevExpress.Data.ColumnSortOrder, _groupIndex As Integer = -1
         Public Property SortOrder As DevExpress.Data.ColumnSortOrder
-        Public Property GroupIndex As Integer = -1
+            Get
+                Return _sortOrder
+            End Get
+            Set(value As DevExpress.Data.ColumnSortOrder)
+                _sortOrder = value
+                If Owner IsNot Nothing Then Owner.RefreshData()
+            End Set
+        End Property
+        Public Property GroupIndex As Integer
+            Get
+                Return _groupIndex
+            End Get
+            Set(value As Integer)
+                _groupIndex = value
+                Changed()
+                If Owner IsNot Nothing Then Owner.RefreshData()
+            End Set
+        End Property
         Public Property UnboundType As DevExpress.Data.UnboundColumnType
         Public Property Tag As Object
 
@@ -202,7 +221,7 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        ''' <summary>Groups the view by this column (kept as GroupIndex; rows are not drawn grouped).</summary>
+        ''' <summary>Groups the view by this column: its rows sorted by it, the column shown first.</summary>
         Public Sub Group()
             If GroupIndex < 0 Then GroupIndex = 0
         End Sub
@@ -617,7 +636,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Re-reads the list, applies the filter, keeps the focused row object when it can.</summary>
         Public Sub RefreshData()
             Dim focusedRow = GetFocusedRow()
-            _rows = FilterRows()
+            _rows = SortRows(FilterRows())
             Dim g = Dgv
             If g IsNot Nothing Then
                 Dim n = If(g.ColumnCount = 0, 0, _rows.Count)
@@ -711,6 +730,48 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Try
             result.Sort()
             Return result
+        End Function
+
+        ''' <summary>Orders the rows by the grouped columns, then by the columns with a SortOrder.</summary>
+        Private Function SortRows(ByVal rows As List(Of Integer)) As List(Of Integer)
+            Dim keys = Columns.Where(Function(c) c.GroupIndex >= 0).OrderBy(Function(c) c.GroupIndex).Concat(
+                Columns.Where(Function(c) c.GroupIndex < 0 AndAlso c.SortOrder <> DevExpress.Data.ColumnSortOrder.None)).ToList()
+            If keys.Count = 0 OrElse _list Is Nothing Then Return rows
+            Dim sorted As IOrderedEnumerable(Of Integer) = Nothing
+            For Each c In keys
+                Dim p = Prop(c.FieldName)
+                If p Is Nothing Then Continue For
+                Dim key As Func(Of Integer, Object) = Function(i) p.GetValue(_list(i))
+                Dim desc = c.SortOrder = DevExpress.Data.ColumnSortOrder.Descending
+                If sorted Is Nothing Then
+                    sorted = If(desc, rows.OrderByDescending(key, Comparer(Of Object).Default), rows.OrderBy(key, Comparer(Of Object).Default))
+                Else
+                    sorted = If(desc, sorted.ThenByDescending(key, Comparer(Of Object).Default), sorted.ThenBy(key, Comparer(Of Object).Default))
+                End If
+            Next
+            Return If(sorted Is Nothing, rows, sorted.ToList())
+        End Function
+
+        ''' <summary>True when a format condition holds for the cell (or, with ApplyToRow, for the row).</summary>
+        Private Function ConditionHolds(ByVal s As StyleFormatCondition, ByVal rowHandle As Integer) As Boolean
+            If s.Column Is Nothing Then Return False
+            Dim v = GetRowCellValue(rowHandle, s.Column.FieldName)
+            Dim cmp = Function(o As Object) As Integer
+                          Dim a As Decimal, b As Decimal
+                          If Decimal.TryParse(CStr(If(v, "")), a) AndAlso Decimal.TryParse(CStr(If(o, "")), b) Then Return a.CompareTo(b)
+                          Return String.Compare(CStr(If(v, "")), CStr(If(o, "")), StringComparison.OrdinalIgnoreCase)
+                      End Function
+            Select Case s.Condition
+                Case FormatConditionEnum.Equal : Return cmp(s.Value1) = 0
+                Case FormatConditionEnum.NotEqual : Return cmp(s.Value1) <> 0
+                Case FormatConditionEnum.Less : Return cmp(s.Value1) < 0
+                Case FormatConditionEnum.Greater : Return cmp(s.Value1) > 0
+                Case FormatConditionEnum.LessOrEqual : Return cmp(s.Value1) <= 0
+                Case FormatConditionEnum.GreaterOrEqual : Return cmp(s.Value1) >= 0
+                Case FormatConditionEnum.Between : Return cmp(s.Value1) >= 0 AndAlso cmp(s.Value2) <= 0
+                Case FormatConditionEnum.NotBetween : Return cmp(s.Value1) < 0 OrElse cmp(s.Value2) > 0
+            End Select
+            Return False
         End Function
 
         ' ---- rows and focus ----
@@ -853,7 +914,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _layingOut = True
             Try
                 g.Columns.Clear()
-                Dim shown = Columns.Where(Function(c) c.Visible).OrderBy(Function(c) If(c.VisibleIndex < 0, Integer.MaxValue, c.VisibleIndex)).ToList()
+                Dim shown = Columns.Where(Function(c) c.Visible).OrderBy(Function(c) If(c.GroupIndex < 0, Integer.MaxValue, c.GroupIndex)).ThenBy(Function(c) If(c.VisibleIndex < 0, Integer.MaxValue, c.VisibleIndex)).ToList()
                 For Each c In shown
                     Dim dc As DataGridViewColumn
                     Dim p = Prop(c.FieldName)
@@ -925,6 +986,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim c = TryCast(Dgv.Columns(e.ColumnIndex).Tag, GridColumn)
             If c Is Nothing Then Exit Sub
             Dim v = GetRowCellValue(e.RowIndex, c.FieldName)
+            If c.GroupIndex >= 0 AndAlso e.RowIndex > 0 AndAlso Equals(v, GetRowCellValue(e.RowIndex - 1, c.FieldName)) Then e.Value = "" : Exit Sub
             If TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then
                 e.Value = v
             Else
@@ -956,6 +1018,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If c Is Nothing Then Exit Sub
             Dim a As New AppearanceObject
             Dim v = GetRowCellValue(e.RowIndex, c.FieldName)
+            For Each s In FormatConditions
+                If (s.ApplyToRow OrElse s.Column Is c) AndAlso ConditionHolds(s, e.RowIndex) Then
+                    If Not s.Appearance.ForeColor.IsEmpty Then a.ForeColor = s.Appearance.ForeColor
+                    If Not s.Appearance.BackColor.IsEmpty Then a.BackColor = s.Appearance.BackColor
+                End If
+            Next
             RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(e.RowIndex, c, v, a))
             Dim d As New RowCellCustomDrawEventArgs(e.RowIndex, c, v, TryCast(e.Value, String), a)
             RaiseEvent CustomDrawCell(Me, d)
