@@ -408,11 +408,14 @@ Namespace DevExpress.XtraBars.Ribbon
         Inherits Panel
         Implements ISupportInitialize
         Public Event ItemClick As ItemClickEventHandler
-        Private ReadOnly _strip As New ToolStrip With {.Dock = DockStyle.Fill, .GripStyle = ToolStripGripStyle.Hidden, .ImageScalingSize = New Size(32, 32)}
+        Private ReadOnly _strip As New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden, .ImageScalingSize = New Size(32, 32), .LayoutStyle = ToolStripLayoutStyle.Flow}
         Private ReadOnly _manager As New BarManager
 
         Public Sub New()
             Dock = DockStyle.Top
+            ' Every item stays on show: the strip wraps its items and the ribbon takes the strip's height.
+            AutoSize = True
+            AutoSizeMode = AutoSizeMode.GrowAndShrink
             Controls.Add(_strip)
             AddHandler _manager.ItemClick, Sub(s, e) RaiseEvent ItemClick(Me, e)
             ExpandCollapseItem = New BarButtonItem With {.Visibility = BarItemVisibility.Never}
