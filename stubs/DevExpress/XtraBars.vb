@@ -474,6 +474,11 @@ Namespace DevExpress.XtraBars.Ribbon
     Public Class RibbonStatusBar
         Inherits StatusStrip
         Private _ribbon As RibbonControl
+
+        Public Sub New()
+            ' The labels wrap onto a second line rather than dropping off the right end.
+            LayoutStyle = ToolStripLayoutStyle.Flow
+        End Sub
         Public Shadows ReadOnly Property ItemLinks As New StatusLinks(Me)
         Public Property Ribbon As RibbonControl
             Get
