@@ -66,6 +66,15 @@ Public Class MainWindowTests
         Return g.Grid.Controls.OfType(Of DataGridView).First
     End Function
 
+    ''' <summary>The cell as the grid formats it for painting (text and colours).</summary>
+    Private Shared Function Formatted(ByVal g As Trader.GridControl, ByVal h As Integer, ByVal field As String) As DataGridViewCellFormattingEventArgs
+        Dim grid = Dgv(g)
+        Dim col = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) CType(c.Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName = field)
+        Dim e As New DataGridViewCellFormattingEventArgs(col.Index, h, grid.Rows(h).Cells(col.Index).Value, GetType(String), New DataGridViewCellStyle)
+        GetType(DataGridView).GetMethod("OnCellFormatting", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {e})
+        Return e
+    End Function
+
     Private Shared Sub Key(ByVal g As Trader.GridControl, ByVal k As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dgv(g), {New KeyEventArgs(k)})
     End Sub
@@ -157,16 +166,17 @@ Public Class MainWindowTests
         Assert.Same(g.View.Columns(1 - 1), sp.pReportProperties.SelectedObject)
         sp.Close()
         ' F7: ConditionsEditor adds a condition and removes it.
-        Dim added = 0, removed = -1
+        Dim added = 0, removed = -1, colour As Drawing.Color
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim ce = Application.OpenForms.OfType(Of ConditionsEditor).FirstOrDefault
                                If ce Is Nothing Then Exit Sub
                                t.Stop()
                                ce.CmbColumn.SelectedItem = "Code"
-                               ce.TxtValue.Text = "STANDART"
+                               ce.TxtValue.Text = CStr(g.View.GetRowCellValue(0, "Code"))
                                ce.BtnAdd.PerformClick()
                                added = g.View.FormatConditions.Count
+                               colour = Formatted(g, 0, "Code").CellStyle.ForeColor
                                ce.LstConditions.SelectedIndex = 0
                                ce.BtnRemove.PerformClick()
                                removed = g.View.FormatConditions.Count
@@ -175,6 +185,7 @@ Public Class MainWindowTests
         t.Start()
         Key(g, Keys.F7)
         Assert.Equal(1, added)
+        Assert.Equal(Drawing.Color.Red, colour)
         Assert.Equal(0, removed)
     End Sub
 
@@ -262,12 +273,7 @@ Public Class MainWindowTests
         Assert.True(Pump.WaitFor(Function() t.View.RowCount = SOLVETOR.Orders.Count))
         Dim grid = Dgv(t)
         Dim h = Enumerable.Range(0, t.View.RowCount).First(Function(i) CType(t.View.GetRow(i), UI.UITransaction).OrderId = 99)
-        Dim cell = Function(field As String) As DataGridViewCellFormattingEventArgs
-                       Dim col = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) CType(c.Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName = field)
-                       Dim e As New DataGridViewCellFormattingEventArgs(col.Index, h, grid.Rows(h).Cells(col.Index).Value, GetType(String), New DataGridViewCellStyle)
-                       GetType(DataGridView).GetMethod("OnCellFormatting", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {e})
-                       Return e
-                   End Function
+        Dim cell = Function(field As String) Formatted(t, h, field)
         Assert.Equal("A", cell("OrderType").Value)
         Assert.Equal(Drawing.Color.Honeydew, cell("OrderType").CellStyle.BackColor)
         Assert.Equal("BEK", cell("StatusId").Value)
