@@ -128,7 +128,7 @@ Public Class MainWindowTests
         Click(f, "Hazıra Fiyatlar")
         Click(f, "Gunlere Fiyatlar")
         Dim spot = GridIn(f, PanelType.SPOTFIYAT), fwd = GridIn(f, PanelType.GUNLERE)
-        Dim row = CType(spot.View.GetRow(0), UI.UIProvider)
+        Dim row = CType(spot.View.GetRow(0), Trader.UI.UIProvider)
         Dim n = fwd.View.RowCount
         row.TDay = 1
         Assert.True(Pump.WaitFor(Function() spot.View.RowCount = 0 AndAlso fwd.View.RowCount = n + 1, 5000))
@@ -268,11 +268,11 @@ Public Class MainWindowTests
         Assert.Equal("Valor", CType(Dgv(f.GridProvidersT).Columns(0).Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName)
         Assert.True(f.GridProviders.View.RowCount > 0 AndAlso f.GridProvidersT.View.RowCount > 0)
         ' The transactions grid: texts and colours of a pending buy.
-        SOLVETOR.Orders.Add(New UI.UITransaction With {.OrderId = 99, .OrderType = OrderType.ALIS, .StatusId = UI.OrderStatus.Bekliyor, .Amount = 10, .Price = 1.1D, .TradeDate = Now})
+        SOLVETOR.Orders.Add(New Trader.UI.UITransaction With {.OrderId = 99, .OrderType = OrderType.ALIS, .StatusId = Trader.UI.OrderStatus.Bekliyor, .Amount = 10, .Price = 1.1D, .TradeDate = Now})
         Dim t = f.GirdTransaction1
         Assert.True(Pump.WaitFor(Function() t.View.RowCount = SOLVETOR.Orders.Count))
         Dim grid = Dgv(t)
-        Dim h = Enumerable.Range(0, t.View.RowCount).First(Function(i) CType(t.View.GetRow(i), UI.UITransaction).OrderId = 99)
+        Dim h = Enumerable.Range(0, t.View.RowCount).First(Function(i) CType(t.View.GetRow(i), Trader.UI.UITransaction).OrderId = 99)
         Dim cell = Function(field As String) Formatted(t, h, field)
         Assert.Equal("A", cell("OrderType").Value)
         Assert.Equal(Drawing.Color.Honeydew, cell("OrderType").CellStyle.BackColor)
