@@ -34,6 +34,13 @@ Public Class StandIn
         Return p
     End Function
 
+    Shared Sub New()
+        ' Each open grid's timer waits on Invoke until the test thread pumps messages, while a web
+        ' service call on the test thread needs a pool thread: enough pool threads keep the two
+        ' from waiting on each other, as the program's own message loop does.
+        Threading.ThreadPool.SetMinThreads(200, 200)
+    End Sub
+
     Public Sub New()
         DataFile = Path.Combine(Path.GetTempPath(), "fxserver-" & Guid.NewGuid.ToString("N") & ".xml")
         RelayPort = FreePort()
@@ -95,6 +102,12 @@ Public Class StandIn
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The test thread pumps no messages after a test, so the grids' timers would block the
+        ' thread pool on Invoke: the forms a test left open go with it, as when the program ends.
+        Application.DoEvents()
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
         Try
             Process.Kill()
         Catch ex As Exception
@@ -102,6 +115,11 @@ Public Class StandIn
         File.Delete(DataFile)
         ' Program.Close and Terminate end the program's process; the next test starts as a new
         ' process would, with Socket not closed.
-        GetType(Trader.Socket).GetField("_Close", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, False)
+        Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
+        GetType(Trader.Socket).GetField("_Close", Hidden).SetValue(Nothing, False)
+        GetType(Trader.Program).GetField("_Closed", Hidden).SetValue(Nothing, False)
+        For Each alert In {"MessageAlert", "OrderAlert"}
+            If GetType(Trader.Program).GetProperty(alert, Hidden).GetValue(Nothing) Is Nothing Then GetType(Trader.Program).GetProperty(alert, Hidden).SetValue(Nothing, New DevExpress.XtraBars.Alerter.AlertControl)
+        Next
     End Sub
 End Class
