@@ -115,11 +115,6 @@ Public Class StandIn
         File.Delete(DataFile)
         ' Program.Close and Terminate end the program's process; the next test starts as a new
         ' process would, with Socket not closed.
-        Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
-        GetType(Trader.Socket).GetField("_Close", Hidden).SetValue(Nothing, False)
-        GetType(Trader.Program).GetField("_Closed", Hidden).SetValue(Nothing, False)
-        For Each alert In {"MessageAlert", "OrderAlert"}
-            If GetType(Trader.Program).GetProperty(alert, Hidden).GetValue(Nothing) Is Nothing Then GetType(Trader.Program).GetProperty(alert, Hidden).SetValue(Nothing, New DevExpress.XtraBars.Alerter.AlertControl)
-        Next
+        GetType(Trader.Socket).GetField("_Close", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, False)
     End Sub
 End Class
