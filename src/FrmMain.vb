@@ -84,6 +84,7 @@ Public Class FrmMain
             p_Musteriler.Visibility = _IsProvider
             p_FiyatTanimla.Visibility = _IsProvider
             p_OfflineEmir.Visibility = _IsProvider
+            p_OpenOrders.Visibility = _IsProvider
             p_PanoEkranı.Visibility = _IsProvider
             p_PanoFiyatTanimlama.Visibility = _IsProvider
         End If

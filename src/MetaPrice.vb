@@ -120,6 +120,7 @@ Public Class MetaPrice
     ''' </summary>
     Protected Function SetField(Of T)(ByRef field As T, value As T, propertyName As String) As Boolean
         If EqualityComparer(Of T).Default.Equals(field, value) Then Return False
+        If propertyName = "Buy" Or propertyName = "Sell" Then _LastChangeDate = Now
         field = value
         OnPropertyChanged(propertyName)
         Return True

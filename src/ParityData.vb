@@ -12,6 +12,7 @@ Public Class ParityData
             Updated = UIParity.ToList().OrderBy(Function(x) x.RowNo).ToList
 
             For Each UI As UIParity In Updated
+                UI.OnMetaChanged(Me, Nothing)
                 Dim nIndex As Integer = Me.ToList().FindIndex(Function(f) f.Id = UI.Id)
                 If nIndex = -1 Then
                     Me.Add(UI)

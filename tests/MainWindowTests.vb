@@ -113,7 +113,7 @@ Public Class MainWindowTests
         Dim f = Open("5002", "5678")
         Assert.Equal("HAYIR", f.LblProvider.Caption)
         Dim strip = f.RibbonControl.Controls.OfType(Of ToolStrip).First
-        For Each c In {"Piyasa Fiyatları", "Client Listesi", "Client Grupları", "Fiyat Tanımları", "Bakiye Listesi", "Pano Fiyat Tanımla", "Offline Emir", "Pano Ekranı"}
+        For Each c In {"Piyasa Fiyatları", "Client Listesi", "Client Grupları", "Fiyat Tanımları", "Bakiye Listesi", "Pano Fiyat Tanımla", "Offline Emir", "Pano Ekranı", "Açık   Pozisyonlarım"}
             Assert.False(strip.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = c).Available, c)
         Next
         Assert.True(strip.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Hazıra Fiyatlar").Available)
@@ -222,6 +222,17 @@ Public Class MainWindowTests
         End Using
         Click(f, "Yenile")
         Assert.True(Pump.WaitFor(Function() g.View.RowCount = n + 1 AndAlso Dgv(g).RowCount = n + 1, 10000))
+    End Sub
+
+    <Fact>
+    Public Sub RefreshKeepsTheLivePrices()
+        Dim f = Open("5001", "1234")
+        Dim p = SOLVETOR.Parities.ToList.Find(Function(x) x.MetaCode = "EURUSD")
+        Assert.True(Pump.WaitFor(Function() p.Buy <> 0))
+        Dim before = SOLVETOR.LastDate
+        Click(f, "Yenile")
+        Assert.True(Pump.WaitFor(Function() SOLVETOR.LastDate <> before))
+        Assert.Equal(CDbl(SOLVETOR.Meta.GetPrice("EURUSD").Buy * p.Factor), p.Buy, 6)
     End Sub
 
     <Fact>

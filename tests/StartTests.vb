@@ -34,4 +34,16 @@ Public Class StartTests
         Receive("{3}TESTCODE;1.9;2.0;2026-01-01 10:00:02")
         Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.ToList.Find(Function(p) p.Code = "TESTCODE").Buy = 1.9D))
     End Sub
+
+    <Fact>
+    Public Sub ChangedPriceIsMarkedForASecond()
+        Receive("{4}MARKCODE;1.5;1.6;2026-01-01 10:00:00")
+        Assert.True(Pump.WaitFor(Function() SOLVETOR.Meta.ToList.Exists(Function(p) p.Code = "MARKCODE")))
+        Dim m = SOLVETOR.Meta.GetPrice("MARKCODE")
+        Assert.True(Pump.WaitFor(Function() Not m.HasChanged, 3000))
+        Pump.WaitForPrices()
+        Receive("{3}MARKCODE;1.7;1.8;2026-01-01 10:00:01")
+        Assert.True(Pump.WaitFor(Function() m.Buy = 1.7D))
+        Assert.True(m.HasChanged)
+    End Sub
 End Class

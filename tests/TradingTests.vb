@@ -219,6 +219,21 @@ Public Class TradingTests
     End Sub
 
     <Fact>
+    Public Sub ReversingSellCountsItsExcessAgainstTheLimit()
+        BeginAs("5001", "1234")
+        Program.Trade = True
+        Dim position = Function() SOLVETOR.OpenOrders.ToList.Where(Function(o) o.ClientId = 2 AndAlso o.ParityId = 1).Sum(Function(o) o.Amount)
+        Using trader As New Terminal(Server.RelayPort, 2)
+            Assert.True(trader.IsOnline(1, True))
+            If position() <= 0 Then Serve(trader, 0, CStr(16000 - position()))
+            Assert.True(position() > 0)
+            ' What the sell leaves short (200,000 EUR) is worth more than the whole limit (100,000 USD).
+            Assert.Equal(CInt(OrderCode.LimitExceeded).ToString, Serve(trader, 1, CStr(position() + 200000))(2))
+        End Using
+        Socket.Close()
+    End Sub
+
+    <Fact>
     Public Sub ProviderHedgesAnOrderOnTheTicket()
         BeginAs("5001", "1234")
         Program.Trade = True

@@ -122,6 +122,7 @@ Public Class UIBoardItem
     End Sub
 
     Public Sub New(Item As String)
+        AddHandler SOLVETOR.Meta.ListChanged, AddressOf OnMetaChanged
         Dim Arr = Item.Split(";"c)
         ' Only a line with exactly six fields is loaded; any other line leaves every property at
         ' its default.
@@ -153,6 +154,13 @@ Public Class UIBoardItem
 #End Region
 
 #Region "Parity Fired"
+
+    ' An item read before the feed brought its code is linked when the code arrives.
+    Private Sub OnMetaChanged(sender As Object, e As ListChangedEventArgs)
+        If Parity IsNot Nothing Then Return
+        Parity = SOLVETOR.Meta.ToList.Find(Function(f) f.Code = MetaCode)
+        PriceChanged()
+    End Sub
 
     Public Sub PriceChanged() Handles Parity.PropertyChanged
         If Parity IsNot Nothing Then

@@ -110,7 +110,7 @@ Public Class UIClient
     ''' <summary>
     ''' An order against an open position first nets it off, and only the excess is counted. With a
     ''' position of -300, buying 500 counts 200 and buying 200 counts 0. With a position of 300,
-    ''' selling 500 gives -200 and selling 200 gives 0. A flat position or a same-direction order
+    ''' selling 500 counts 200 and selling 200 counts 0. A flat position or a same-direction order
     ''' counts the full Amount.
     ''' </summary>
     Private Function GetFreeAmount(Code As String, OrderType As OrderType, Amount As Double) As Double
@@ -127,7 +127,7 @@ Public Class UIClient
         ElseIf OrderType = Trader.OrderType.SATIS And PosAmount > 0 Then
             FreeAmount = (Amount * -1) + PosAmount
             If FreeAmount < 0 Then
-                Return FreeAmount
+                Return FreeAmount * -1
             Else
                 Return 0
             End If

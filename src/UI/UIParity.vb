@@ -125,7 +125,7 @@ Public Class UIParity
         AddHandler SOLVETOR.Meta.ListChanged, AddressOf OnMetaChanged
     End Sub
 
-    Private Sub OnMetaChanged(sender As Object, e As ListChangedEventArgs)
+    Friend Sub OnMetaChanged(sender As Object, e As ListChangedEventArgs)
         MetaPrice = SOLVETOR.Meta.ToList.Find(Function(f) f.Code = MetaCode)
         If MetaPrice Is Nothing Then Return
         Buy = MetaPrice.Buy * Factor
