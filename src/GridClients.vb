@@ -100,7 +100,7 @@ Public Class GridClients
                 ' The row leaves the grid only after both the delete and the removal from
                 ' SOLVETOR.Clients succeed.
                 If rproduct.Delete Then
-                    If SOLVETOR.Clients.Remove(rproduct) Then Me.View.DeleteSelectedRows()
+                    If SOLVETOR.Clients.Remove(rproduct) Then Me.View.RefreshData()
 
                 End If
             Case MButton.Refresh

@@ -149,6 +149,24 @@ Public Class ProviderTests
     End Sub
 
     <Fact>
+    Public Sub RemovingAClientLeavesTheOthers()
+        Using s = Begin()
+            ' Three clients: the sample trader and two new members.
+            Dim ids = {2, Remote.CreateAccount(New FXRemote.FXMember With {.CompanyName = "Üç"}).Id, Remote.CreateAccount(New FXRemote.FXMember With {.CompanyName = "Dört"}).Id}
+            For Each id In ids.Skip(1)
+                Remote.ClientSave(New FXRemote.FXClient With {.AccountId = 1, .ClientId = id, .GroupId = 1})
+            Next
+            SOLVETOR.Clients.Read()
+            Dim g As New GridClients With {.AllowMenu = True, .Datasource = SOLVETOR.Clients}
+            Using Host(g)
+                Menu(g, "BtnRemove", RowOf(g, Function(r) r.ClientId = ids(1)))
+                Assert.Equal({ids(0), ids(2)}, SOLVETOR.Clients.Select(Function(c) c.ClientId).OrderBy(Function(x) x).ToArray)
+                Assert.Equal(2, g.View.RowCount)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GroupsJob()
         Using s = Begin(), trader As New RawMember(s, 2)
             Dim g As New GridGroups With {.AllowMenu = True, .Datasource = SOLVETOR.Groups}
@@ -206,6 +224,21 @@ Public Class ProviderTests
     End Sub
 
     <Fact>
+    Public Sub ProductSavedAfterARefusalIsListed()
+        Using s = Begin()
+            Using f As New DFProduct(Nothing)
+                f.Show()
+                f.CmbParite.EditValue = 1 : f.CmbVade.SelectedIndex = 0
+                f.SimpleButton1.PerformClick()
+                f.CmbParite.EditValue = 2
+                f.SimpleButton1.PerformClick()
+            End Using
+            Dim p = Remote.GetProductList(1).Single(Function(x) x.ParityId = 2)
+            Assert.Contains(SOLVETOR.Products, Function(x) x.Id = p.Id)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PriceBoardJob()
         IO.File.Delete("Display.dat")
         Using s = Begin()
@@ -243,6 +276,17 @@ Public Class ProviderTests
                 Assert.Empty(SOLVETOR.MyBoard)
             End Using
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedBoardItemFollowsItsCodeWhenTheFeedBringsIt()
+        IO.File.WriteAllText("Display.dat", "XAUUSD;ALTIN;Altın;1;0.5;0.7" & vbNewLine)
+        Using s = Begin()
+            SOLVETOR.MyBoard.Read()
+            s.Type("XAUUSD 2000 2001")
+            Assert.True(Pump.WaitFor(Function() SOLVETOR.MyBoard(0).Buy = 2000.5))
+        End Using
+        IO.File.Delete("Display.dat")
     End Sub
 
     <Fact>

@@ -26,12 +26,10 @@ Public Class DFProduct
     End Sub
     Public Sub SaveProduct() Handles SimpleButton1.Click
         Try
-            Dim isNew As Boolean = False
-
             If Me.Product Is Nothing Then
                 Product = New UIProduct
-                isNew = True
             End If
+            Dim isNew As Boolean = Product.Id = 0
             Product.AccountId = Program.AccountId
             Product.ParityId = Me.CmbParite.EditValue
             ' Item order makes the index the day count: SPOT is 0, T1 is 1, up to T30 at 30.
