@@ -111,8 +111,10 @@ Public Class Program
         Socket.Close()
         SOLVETOR.DisposeAll()
         SaveSettings()
-        My.Application.CloseAllForm()
         MessageBox.Show(Message, "FXTrader Sonlandırıldı.", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification)
+        ' Closed as the user closes it, so that its message loop, and then the program's, end.
+        ParentForm.Close()
+        My.Application.CloseAllForm()
         Application.ExitThread()
         Application.Exit()
     End Sub

@@ -199,7 +199,7 @@ Public Class Socket
                     scm.Start()
 
                 Case CommandType.Terminate
-                    Program.Terminate("Başka Bir Bilgisayardan(IP Adresi:" & Result.arg(0) & ") Oturum Açıldığı için Program Kapatıldı.")
+                    Program.ParentForm.BeginInvoke(New MethodInvoker(Sub() Program.Terminate("Başka Bir Bilgisayardan(IP Adresi:" & Result.arg(0) & ") Oturum Açıldığı için Program Kapatıldı.")))
 
                 Case CommandType.AllClose
                     scm = New Task(Sub() UI.UITransaction.ReciveMetaTicket(Result))

@@ -135,9 +135,9 @@ Public Class Utils
     Public Shared Sub RunUpdate(ByVal version As String)
         Using W As New WaitDialogForm("Güncelleştirmeler Denetleniyor...")
             System.Threading.Thread.Sleep(2000)
-            ' The updater starts without waiting, and End then stops this process, so the caller
-            ' never regains control.
-            Shell("liveupdate.exe " + version, AppWinStyle.NormalFocus, False)
+            ' The updater beside the program starts without waiting, and End then stops this
+            ' process, so the caller never regains control.
+            Shell("""" & My.Application.Info.DirectoryPath & "\liveupdate.exe"" " + version, AppWinStyle.NormalFocus, False)
             End
         End Using
     End Sub

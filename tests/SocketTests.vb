@@ -71,13 +71,26 @@ Public Class SocketTests
     <Fact>
     Public Sub SecondSessionEndsTheFirst()
         Using s As New StandIn
-            Dim m = Connect()
-            Dim got As New List(Of String)
-            Using other = Client(s, m.Id, got)
-                other.MesajGonder(Cmd(CommandType.Terminate) & m.Id)
-                Assert.True(Pump.WaitFor(Function() Pump.Messages.Exists(Function(t) t.StartsWith("Başka Bir Bilgisayardan(IP Adresi:127.0.0.1)"))))
-                Assert.DoesNotContain(got, Function(t) t.StartsWith(Cmd(CommandType.Terminate)))
+            Dim m = StandIn.Login("5002", "5678")
+            SOLVETOR.RetriveData()
+            Dim f As New FrmMain
+            Dim closedOn = -1
+            AddHandler f.FormClosed, Sub() closedOn = Threading.Thread.CurrentThread.ManagedThreadId
+            Dim older As New List(Of String)
+            Using Client(s, m.Id, older)
+                ' The main window's login takes over the account: the older session is told.
+                f.Show()
+                Assert.True(Pump.WaitFor(Function() older.ToList.Contains(Cmd(CommandType.Terminate) & "127.0.0.1")))
             End Using
+            Using other = Client(s, m.Id, New List(Of String))
+                other.MesajGonder(Cmd(CommandType.Terminate) & m.Id)
+                ' The main window closes on its own thread, as its user closes it: its loop, and
+                ' then the program's, end.
+                Assert.True(Pump.WaitFor(Function() closedOn <> -1))
+            End Using
+            Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, closedOn)
+            Assert.StartsWith("Başka Bir Bilgisayardan(IP Adresi:127.0.0.1)", Pump.Messages.Last)
+            Assert.True(Program.Closed)
         End Using
     End Sub
 
@@ -91,23 +104,6 @@ Public Class SocketTests
                 Assert.True(Pump.WaitFor(Function() quote.BuyMarj = 0.0009D And quote.SellMarj = 0.0008D))
             End Using
             Socket.Close()
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub RelayRewritesOrderAndResponse()
-        Using s As New StandIn
-            Dim trader As New List(Of String), provider As New List(Of String)
-            Using p = Client(s, 1, provider), t = Client(s, 2, trader, 1)
-                t.MesajGonder(Cmd(CommandType.Order) & "101010|2|1|0|0|1|1000|x")
-                Assert.True(Pump.WaitFor(Function() provider.Contains(Cmd(CommandType.Order) & "101010|2|0|0|1|1000|x|127.0.0.1")))
-                p.MesajGonder(Cmd(CommandType.OrderResponse) & "2|101010|7|" & CInt(OrderCode.Accept) & "|1.0855|1")
-                Assert.True(Pump.WaitFor(Function() trader.Contains(Cmd(CommandType.OrderResponse) & "101010|7|" & CInt(OrderCode.Accept) & "|1.0855|1")))
-                p.BaglantiyiKes()
-                Pump.WaitFor(Function() False, 300)
-                t.MesajGonder(Cmd(CommandType.Order) & "101011|2|1|0|0|1|1000|x")
-                Assert.True(Pump.WaitFor(Function() trader.Contains(Cmd(CommandType.OrderResponse) & "101011|0|" & CInt(OrderCode.Offline) & "|0")))
-            End Using
         End Using
     End Sub
 

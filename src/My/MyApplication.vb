@@ -61,6 +61,9 @@ Partial Class MyApplication
         Threading.Thread.CurrentThread.CurrentCulture = Culture
         ' Resource lookup uses the same culture as number and date formatting.
         Threading.Thread.CurrentThread.CurrentUICulture = Culture
+        ' The login window's shared constructor (the update check) may End the program: it runs
+        ' here, before My.Forms allocates the window, or Mono's exit waits on that unbuilt window.
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(FXForms.DFLogin).TypeHandle)
     End Sub
     Public Sub CloseAllForm()
         ' If any dispose throws, the remaining forms are left open and no error is reported.
