@@ -285,7 +285,8 @@ Public Class TradingTests
             Assert.True(Pump.WaitFor(Function() SOLVETOR.Orders.ToList.Find(Function(o) o.OrderId = id).StatusId = OrderStatus.Tamamlandı))
         End Using
         Assert.Equal(1.25D, SOLVETOR.Orders.ToList.Find(Function(o) o.OrderId = id).Price)
-        Assert.Equal(before + 1250.0, Booked(1, "USD", False), 6)
+        ' The status is set on the socket's thread before the order is booked.
+        Assert.True(Pump.WaitFor(Function() Math.Round(Booked(1, "USD", False) - before, 6) = 1250.0))
         Socket.Close()
     End Sub
 
