@@ -60,42 +60,6 @@ Public Module Ui
     End Function
 End Module
 
-''' <summary>A second member on the relay, speaking the wire format "{n}a|b|c" itself.</summary>
-Public Class RawMember
-    Implements IDisposable
-    Public ReadOnly Got As New List(Of String)
-    Private WithEvents C As HIK.ASMES.IstemciTarafi.ASMESIstemcisi
-
-    Public Sub New(ByVal s As StandIn, ByVal id As Integer)
-        C = New HIK.ASMES.IstemciTarafi.ASMESIstemcisi("127.0.0.1", s.RelayPort, Program.SocketKey)
-        C.Baglan()
-        Send(HIK.ASMES.CommandType.Ping, id.ToString)
-    End Sub
-
-    Public Sub Send(ByVal cmd As HIK.ASMES.CommandType, ByVal args As String)
-        C.MesajGonder("{" & CInt(cmd) & "}" & args)
-    End Sub
-
-    Private Sub Recived(ByVal e As HIK.ASMES.MesajAlmaArgumanlari) Handles C.YeniMesajAlindi
-        SyncLock Got
-            Got.Add(e.Mesaj)
-        End SyncLock
-    End Sub
-
-    Public Function WaitFor(ByVal cmd As HIK.ASMES.CommandType, ByVal args As String) As Boolean
-        Dim m = "{" & CInt(cmd) & "}" & args
-        Return Pump.WaitFor(Function()
-                                SyncLock Got
-                                    Return Got.Exists(Function(g) g.StartsWith(m))
-                                End SyncLock
-                            End Function, 10000)
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        C.BaglantiyiKes()
-    End Sub
-End Class
-
 Public Class ProviderTests
 
     <Fact>

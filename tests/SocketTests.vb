@@ -1,5 +1,4 @@
 Imports HIK.ASMES
-Imports HIK.ASMES.IstemciTarafi
 Imports Trader
 
 ''' <summary>The socket link's jobs (issue 5) against the stand-in relay.</summary>
@@ -12,26 +11,6 @@ Public Class SocketTests
         Socket.Connect()
         Pump.WaitFor(Function() Socket.IsConnected)
         Return m
-    End Function
-
-    ''' <summary>A raw client of the relay, bound to a member id once the relay has these members online; keeps what it receives.</summary>
-    Private Shared Function Client(ByVal s As StandIn, ByVal memberId As Integer, ByVal got As List(Of String), ByVal ParamArray online() As Integer) As ASMESIstemcisi
-        Dim c As New ASMESIstemcisi("127.0.0.1", s.RelayPort, Program.SocketKey)
-        AddHandler c.YeniMesajAlindi, Sub(e)
-                                           SyncLock got
-                                               got.Add(e.Mesaj)
-                                           End SyncLock
-                                       End Sub
-        c.Baglan()
-        c.MesajGonder(Cmd(CommandType.Ping) & memberId)
-        Dim ids = online.Concat({memberId})
-        c.MesajGonder(Cmd(CommandType.ClientStatus) & String.Join("|", ids))
-        Pump.WaitFor(Function() got.ToList.Contains(Cmd(CommandType.ClientResponse) & String.Join("|", ids.Select(Function(i) i & ":1"))))
-        Return c
-    End Function
-
-    Private Shared Function Cmd(ByVal c As CommandType) As String
-        Return "{" & CInt(c) & "}"
     End Function
 
     <Fact>
@@ -76,14 +55,14 @@ Public Class SocketTests
             Dim f As New FrmMain
             Dim closedOn = -1
             AddHandler f.FormClosed, Sub() closedOn = Threading.Thread.CurrentThread.ManagedThreadId
-            Dim older As New List(Of String)
-            Using Client(s, m.Id, older)
+            Using older As New RawMember(s, m.Id)
+                Assert.True(older.IsOnline(m.Id, True))
                 ' The main window's login takes over the account: the older session is told.
                 f.Show()
-                Assert.True(Pump.WaitFor(Function() older.ToList.Contains(Cmd(CommandType.Terminate) & "127.0.0.1")))
+                Assert.True(older.WaitFor(CommandType.Terminate, "127.0.0.1"))
             End Using
-            Using other = Client(s, m.Id, New List(Of String))
-                other.MesajGonder(Cmd(CommandType.Terminate) & m.Id)
+            Using other As New RawMember(s, m.Id)
+                other.Send(CommandType.Terminate, m.Id.ToString)
                 ' The main window closes on its own thread, as its user closes it: its loop, and
                 ' then the program's, end.
                 Assert.True(Pump.WaitFor(Function() closedOn <> -1))
@@ -99,8 +78,9 @@ Public Class SocketTests
         Using s As New StandIn
             Dim m = Connect()
             Dim quote = SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1)
-            Using provider = Client(s, 1, New List(Of String), m.Id)
-                provider.MesajGonder(Cmd(CommandType.ProductChanged) & "U|1|0.0009|0.0008|1|" & m.Id)
+            Using provider As New RawMember(s, 1)
+                Assert.True(provider.IsOnline(m.Id, True))
+                provider.Send(CommandType.ProductChanged, "U|1|0.0009|0.0008|1|" & m.Id)
                 Assert.True(Pump.WaitFor(Function() quote.BuyMarj = 0.0009D And quote.SellMarj = 0.0008D))
             End Using
             Socket.Close()

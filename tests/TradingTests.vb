@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports HIK.ASMES.IstemciTarafi
 Imports Trader
 Imports Trader.UI
 
@@ -15,54 +14,6 @@ Public Class TradingTests
     Public Sub New(ByVal server As StandIn)
         Me.Server = server
     End Sub
-
-    ''' <summary>The other terminal: a raw client bound to a member id, keeping what it receives.</summary>
-    Private Class Terminal
-        Implements IDisposable
-        Public ReadOnly Client As ASMESIstemcisi
-        Public ReadOnly Got As New List(Of String)
-
-        Public Sub New(ByVal port As Integer, ByVal id As Integer)
-            Client = New ASMESIstemcisi("127.0.0.1", port, "")
-            AddHandler Client.YeniMesajAlindi, Sub(e)
-                                                   SyncLock Got
-                                                       Got.Add(e.Mesaj)
-                                                   End SyncLock
-                                               End Sub
-            Client.Baglan()
-            Send("{1}" & id)
-        End Sub
-
-        Public Sub Send(ByVal text As String)
-            Client.MesajGonder(text)
-        End Sub
-
-        ''' <summary>Waits for the first message of a command that was not taken yet, and takes it.</summary>
-        Public Function Take(ByVal cmd As HIK.ASMES.CommandType, Optional ByVal timeout As Integer = 10000) As String()
-            Dim head = "{" & CInt(cmd) & "}"
-            Dim found As String = Nothing
-            Pump.WaitFor(Function()
-                             SyncLock Got
-                                 found = Got.Find(Function(m) m.StartsWith(head))
-                                 If found IsNot Nothing Then Got.Remove(found)
-                             End SyncLock
-                             Return found IsNot Nothing
-                         End Function, timeout)
-            Return If(found Is Nothing, Nothing, found.Substring(head.Length).Split("|"c))
-        End Function
-
-        ''' <summary>Asks the relay whether a member is online until the answer is the one wanted.</summary>
-        Public Function IsOnline(ByVal id As Integer, ByVal wanted As Boolean) As Boolean
-            Return Pump.WaitFor(Function()
-                                    Send("{5}" & id)
-                                    Return Take(HIK.ASMES.CommandType.ClientResponse, 1000)?(0) = id & ":" & If(wanted, "1", "0")
-                                End Function)
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Client.Dispose()
-        End Sub
-    End Class
 
     ''' <summary>Starts as BtnLogin_Click goes on after its checks, with the socket link up and prices in.</summary>
     Private Sub BeginAs(ByVal terminal As String, ByVal password As String)
@@ -111,7 +62,7 @@ Public Class TradingTests
     <Fact>
     Public Sub TraderBuysFromTheSpotGridAndTheProviderAccepts()
         BeginAs("5002", "5678")
-        Using provider As New Terminal(Server.RelayPort, 1), host As New Form With {.Width = 600, .Height = 300}
+        Using provider As New RawMember(Server, 1), host As New Form With {.Width = 600, .Height = 300}
             Assert.True(provider.IsOnline(1, True) AndAlso provider.IsOnline(2, True))
             Dim grid As New GridProviders With {.Dock = DockStyle.Fill, .Datasource = SOLVETOR.Providers}
             grid.View.ActiveFilterString = "TDay=0 and IsActive='True' and IsBlocked='False'"
@@ -141,7 +92,7 @@ Public Class TradingTests
     <Fact>
     Public Sub TraderSeesTheOfflineTextWhenTheProviderIsNotConnected()
         BeginAs("5002", "5678")
-        Using other As New Terminal(Server.RelayPort, 3)
+        Using other As New RawMember(Server, 3)
             Assert.True(other.IsOnline(1, False) AndAlso other.IsOnline(2, True))
         End Using
         Dim f As New FXForms.DFMarketOrder(SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1))
@@ -171,7 +122,7 @@ Public Class TradingTests
     End Sub
 
     ''' <summary>Serves a raw trader's order; returns the OrderResponse args after the relay's rewrite.</summary>
-    Private Function Serve(ByVal trader As Terminal, ByVal type As Integer, ByVal amount As String) As String()
+    Private Function Serve(ByVal trader As RawMember, ByVal type As Integer, ByVal amount As String) As String()
         Dim ref = Guid.NewGuid.ToString("N").Substring(0, 8)
         trader.Send("{12}" & ref & "|2|1|0|" & type & "|1|" & amount & "|raw")
         Dim r = trader.Take(HIK.ASMES.CommandType.OrderResponse)
@@ -183,7 +134,7 @@ Public Class TradingTests
     Public Sub ProviderServesAnOrder()
         BeginAs("5001", "1234")
         Program.Trade = True
-        Using trader As New Terminal(Server.RelayPort, 2)
+        Using trader As New RawMember(Server, 2)
             Assert.True(trader.IsOnline(1, True))
             Dim r = Serve(trader, 1, "10000")
             Assert.Equal(CInt(OrderCode.Accept).ToString, r(2))
@@ -202,7 +153,7 @@ Public Class TradingTests
     Public Sub ProviderRefusesOrdersItMustNotServe()
         BeginAs("5001", "1234")
         Dim acc = SOLVETOR.Clients.ToList.Find(Function(c) c.ClientId = 2)
-        Using trader As New Terminal(Server.RelayPort, 2)
+        Using trader As New RawMember(Server, 2)
             Assert.True(trader.IsOnline(1, True))
             Program.Trade = False
             Assert.Equal(CInt(OrderCode.TradeClose).ToString, Serve(trader, 0, "10000")(2))
@@ -223,7 +174,7 @@ Public Class TradingTests
         BeginAs("5001", "1234")
         Program.Trade = True
         Dim position = Function() SOLVETOR.OpenOrders.ToList.Where(Function(o) o.ClientId = 2 AndAlso o.ParityId = 1).Sum(Function(o) o.Amount)
-        Using trader As New Terminal(Server.RelayPort, 2)
+        Using trader As New RawMember(Server, 2)
             Assert.True(trader.IsOnline(1, True))
             If position() <= 0 Then Serve(trader, 0, CStr(16000 - position()))
             Assert.True(position() > 0)
@@ -237,7 +188,7 @@ Public Class TradingTests
     Public Sub ProviderHedgesAnOrderOnTheTicket()
         BeginAs("5001", "1234")
         Program.Trade = True
-        Using trader As New Terminal(Server.RelayPort, 2)
+        Using trader As New RawMember(Server, 2)
             Assert.True(trader.IsOnline(1, True))
             Dim id = CInt(Serve(trader, 0, "10000")(1))
             Dim changed = trader.Take(HIK.ASMES.CommandType.OrderStatusChanged)
@@ -279,7 +230,7 @@ Public Class TradingTests
         Dim id = SaveOrder(OrderStatus.Bekliyor, 1000D, 1.08D)
         SOLVETOR.Orders.Read()
         Dim before = Booked(1, "USD", False)
-        Using provider As New Terminal(Server.RelayPort, 1)
+        Using provider As New RawMember(Server, 1)
             Assert.True(provider.IsOnline(2, True))
             provider.Send("{14}2|" & id & "|1|1.25")
             Assert.True(Pump.WaitFor(Function() SOLVETOR.Orders.ToList.Find(Function(o) o.OrderId = id).StatusId = OrderStatus.Tamamlandı))
@@ -315,7 +266,7 @@ Public Class TradingTests
     Public Sub ServedOrderReachesBalancesPositionsAndOpenPositions()
         BeginAs("5001", "1234")
         Program.Trade = True
-        Using trader As New Terminal(Server.RelayPort, 2)
+        Using trader As New RawMember(Server, 2)
             Assert.True(trader.IsOnline(1, True))
             Dim before = Booked(2, "EUR", False)
             Dim open = SOLVETOR.OpenOrders.ToList.Find(Function(o) o.ClientId = 2 AndAlso o.ParityId = 1)?.Amount
