@@ -79,6 +79,7 @@ Public Class MessagingTests
             If True Then
                 Dim alerts = CType(GetType(Program).GetField("_MessageAlert", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), DevExpress.XtraBars.Alerter.AlertControl).AlertFormList
                 alerts.Clear()
+                Assert.True(trader.IsOnline(1, True))
                 trader.Send(CommandType.Message, "2|1|Selam, kur nedir?")
                 Assert.True(Pump.WaitFor(Function() alerts.Count = 1))
                 Assert.EndsWith(";Selam, kur nedir?", IO.File.ReadAllLines(History).Last)
@@ -98,6 +99,7 @@ Public Class MessagingTests
         Using s = Begin()
             Trader2.[New] = False
             Using stranger As New RawMember(s, 99)
+                Assert.True(stranger.IsOnline(1, True))
                 stranger.Send(CommandType.Message, "99|1|Tanımadığın biri")
                 Pump.WaitFor(Function() False, 1500)
             End Using

@@ -365,6 +365,7 @@ Public Class ProviderTests
             Socket.Connect()
             Assert.Equal({1, p2.Id}, SOLVETOR.Providers.Select(Function(p) p.ProviderId).Distinct.OrderBy(Function(x) x).ToArray)
             Using provider As New RawMember(s, 1)
+                Assert.True(provider.IsOnline(2, True))
                 provider.Send(HIK.ASMES.CommandType.GroupChanged, "R|1|0|0|0|2")
                 Assert.True(Pump.WaitFor(Function() Not SOLVETOR.Providers.ToList.Exists(Function(p) p.ProviderId = 1)))
             End Using

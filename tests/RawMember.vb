@@ -8,6 +8,9 @@ Public Class RawMember
         C = New HIK.ASMES.IstemciTarafi.ASMESIstemcisi("127.0.0.1", s.RelayPort, Trader.Program.SocketKey)
         C.Baglan()
         Send(HIK.ASMES.CommandType.Ping, id.ToString)
+        ' The relay reads each connection on a thread of its own: what the program sends to this
+        ' member is delivered only once the relay has bound this connection to it.
+        If Not IsOnline(id, True) Then Throw New TimeoutException("The relay did not bind member " & id)
     End Sub
 
     Public Sub Send(ByVal cmd As HIK.ASMES.CommandType, ByVal args As String)
@@ -47,7 +50,10 @@ Public Class RawMember
         Return If(found Is Nothing, Nothing, found.Substring(head.Length).Split("|"c))
     End Function
 
-    ''' <summary>Asks the relay whether a member is online until the answer is the one wanted.</summary>
+    ''' <summary>
+    ''' Asks the relay whether a member is online until the answer is the one wanted. A member that
+    ''' has just connected is known to the relay only then: ask before sending to it.
+    ''' </summary>
     Public Function IsOnline(ByVal id As Integer, ByVal wanted As Boolean) As Boolean
         Return Pump.WaitFor(Function()
                                 Send("{5}" & id)
