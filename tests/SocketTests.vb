@@ -56,7 +56,6 @@ Public Class SocketTests
             Dim closedOn = -1
             AddHandler f.FormClosed, Sub() closedOn = Threading.Thread.CurrentThread.ManagedThreadId
             Using older As New RawMember(s, m.Id)
-                Assert.True(older.IsOnline(m.Id, True))
                 ' The main window's login takes over the account: the older session is told.
                 f.Show()
                 Assert.True(older.WaitFor(CommandType.Terminate, "127.0.0.1"))

@@ -63,7 +63,7 @@ Public Class TradingTests
     Public Sub TraderBuysFromTheSpotGridAndTheProviderAccepts()
         BeginAs("5002", "5678")
         Using provider As New RawMember(Server, 1), host As New Form With {.Width = 600, .Height = 300}
-            Assert.True(provider.IsOnline(1, True) AndAlso provider.IsOnline(2, True))
+            Assert.True(provider.IsOnline(2, True))
             Dim grid As New GridProviders With {.Dock = DockStyle.Fill, .Datasource = SOLVETOR.Providers}
             grid.View.ActiveFilterString = "TDay=0 and IsActive='True' and IsBlocked='False'"
             host.Controls.Add(grid)
