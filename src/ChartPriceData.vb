@@ -56,7 +56,7 @@ Public Class ChartPriceData
             End If
             inserting = False
         Catch ex As Exception
-
+            inserting = False
         End Try
     End Sub
 

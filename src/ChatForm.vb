@@ -106,8 +106,8 @@ Public Class ChatForm
         chat.SenderName = Member.NickName
         chat.SendDate = Now
         chat.Message = Me.TxtMessage.Text
-        ' Send returns True only when the socket send and the local save both succeed. Otherwise
-        ' the message is not added to the list.
+        ' Send returns True when the socket send succeeds. Otherwise the message is not added to
+        ' the list.
         Dim Result As Boolean = chat.Send
         If Not Result Then
             MessageBox.Show("Mesajınız Gönderilemedi." & _

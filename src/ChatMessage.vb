@@ -86,10 +86,11 @@ Public Class ChatMessage
         Using Socket As New SocketMessage
             Socket.Command = HIK.ASMES.CommandType.Message
             Socket.arg = {Program.AccountId, Me.ClientId, Me.Message}
-            ' Saved locally only after the socket send succeeds. If the save then fails, False is
-            ' returned even though the message went out.
+            ' Saved locally only after the socket send succeeds. A failed save still returns
+            ' True, since the message went out.
             If Socket.Send Then
-                Return Me.Save
+                Me.Save()
+                Return True
             Else
                 Return False
             End If

@@ -26,7 +26,7 @@ Public Class DFOflineOrder
     Sub Calculate() Handles TxtPrice.TextChanged, TxtAmount.TextChanged
         Dim total As Double = TxtAmount.EditValue * ToNumeric(TxtPrice.EditValue)
         Dim j As Double = TxtAmount.EditValue
-        Dim f As Double = CType(TxtPrice.EditValue, Double)
+        Dim f As Double = ToNumeric(TxtPrice.EditValue)
         If f = 0 Or j = 0 Then
             LblInformations.Text = ""
             BtnBuy.Enabled = False

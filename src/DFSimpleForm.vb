@@ -22,8 +22,7 @@ Public Class DFSimpleForm
 
     Shared Sub New()
         DevExpress.Skins.SkinManager.EnableFormSkins()
-        ' This turns off the cross-thread check for every control, so code such as
-        ' ConnectionChanged can set LblStatus without marshalling.
+        ' This turns off the cross-thread check for every control.
         CheckForIllegalCrossThreadCalls = False
         CurrencyDataController.DisableThreadingProblemsDetection = False
     End Sub
@@ -129,6 +128,11 @@ Public Class DFSimpleForm
     End Sub
     Dim OldStatus As Boolean
     Public Sub ConnectionChanged(Value As Boolean)
+        ' The socket raises this on its own threads; the label is changed on the UI thread.
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New MethodInvoker(Sub() ConnectionChanged(Value)))
+            Return
+        End If
 
         If Value = False Then
             OldStatus = Value

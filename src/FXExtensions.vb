@@ -55,13 +55,14 @@ Module FXExtensions
 
     <System.Runtime.CompilerServices.Extension()> _
     Public Sub FastRemoveAll(Of T)(ByVal list As BindingList(Of T), ByVal predicate As Func(Of T, Boolean))
+        Dim allowRemove As Boolean = list.AllowRemove
         list.AllowRemove = True
         For i As Integer = list.Count - 1 To 0 Step -1
             If (predicate.Invoke(list(i))) Then
                 list.RemoveAt(i)
             End If
         Next
-        list.AllowRemove = False
+        list.AllowRemove = allowRemove
     End Sub
 
     <System.Runtime.CompilerServices.Extension()> _
@@ -119,7 +120,10 @@ Module FXExtensions
                 If p.CanWrite Then
                     For Each n As System.Reflection.PropertyInfo In Item.GetType().GetProperties
                         If n.CanWrite And n.Name = p.Name Then
-                            n.SetValue(Item, p.GetValue(SourceItem, Nothing), Nothing)
+                            Try
+                                n.SetValue(Item, p.GetValue(SourceItem, Nothing), Nothing)
+                            Catch ex As Exception
+                            End Try
                             Exit For
                         End If
                     Next

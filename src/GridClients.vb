@@ -59,7 +59,7 @@ Public Class GridClients
     Private Sub GridControl1_FocusedColumnChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles Me.FocusedColumnChanged
         ' Only the toggle columns can be edited. Every other column stays read-only, so this list
         ' must match the columns given editors on data source change.
-        If e.FocusedColumn.FieldName = "IsSell" Or e.FocusedColumn.FieldName = "IsBuy" Or e.FocusedColumn.FieldName = "CheckOrder" Or e.FocusedColumn.FieldName = "Trade" Or e.FocusedColumn.FieldName = "IsBlocked" Then
+        If e.FocusedColumn IsNot Nothing AndAlso (e.FocusedColumn.FieldName = "IsSell" Or e.FocusedColumn.FieldName = "IsBuy" Or e.FocusedColumn.FieldName = "CheckOrder" Or e.FocusedColumn.FieldName = "Trade" Or e.FocusedColumn.FieldName = "IsBlocked") Then
             Me.View.OptionsBehavior.Editable = True
         Else
             Me.View.OptionsBehavior.Editable = False

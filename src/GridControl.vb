@@ -31,6 +31,8 @@ Public Class GridControl
 
     Private Sub GridControl_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
         RemoveHandler DevExpress.LookAndFeel.UserLookAndFeel.Default.StyleChanged, StyleChangedHandler
+        RemoveHandler RefreshData, AddressOf onRefreshData
+        timer.Dispose()
         Utils.ClearMemory()
     End Sub
 
@@ -189,6 +191,8 @@ Public Class GridControl
 
     Public Sub onRefreshData() Handles Me.RefreshData
         Try
+            ' Without a handle, InvokeRequired cannot tell the timer's thread from the UI thread.
+            If Not Me.IsHandleCreated Then Exit Sub
             ' Calls from the timer thread are marshalled to the UI thread, and Invoke blocks until
             ' the refresh finishes.
             If Not Me.InvokeRequired Then
@@ -224,10 +228,11 @@ Public Class GridControl
         Try
             If Not String.IsNullOrEmpty(NullText) Then
                 Dim View As DevExpress.XtraGrid.Views.Grid.GridView = DirectCast(sender, DevExpress.XtraGrid.Views.Grid.GridView)
-                Dim format As New StringFormat()
-                format.Alignment = StringAlignment.Center
-                format.LineAlignment = StringAlignment.Center
-                e.Graphics.DrawString(NullText, e.Appearance.Font, SystemBrushes.ControlDark, New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height), format)
+                Using format As New StringFormat()
+                    format.Alignment = StringAlignment.Center
+                    format.LineAlignment = StringAlignment.Center
+                    e.Graphics.DrawString(NullText, e.Appearance.Font, SystemBrushes.ControlDark, New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height), format)
+                End Using
             End If
         Catch ex As Exception
         End Try

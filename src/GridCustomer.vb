@@ -48,6 +48,7 @@ Public Class GridCustomer
             Case MButton.Payment
                 ' Needs a focused customer row, since its Id is read directly.
                 Dim d As FXRemote.FXCustomer = Me.View.GetFocusedRow
+                If d Is Nothing Then Exit Select
                 Dim fx As New FXForms.DILocalPayment
                 fx.Show(Me)
                 ' Values are set after Show, then locked, so the payment stays tied to this
@@ -58,6 +59,7 @@ Public Class GridCustomer
                 fx.CmbMusteri.Enabled = False
             Case MButton.NewOrder
                 Dim f As FXRemote.FXCustomer = Me.View.GetFocusedRow
+                If f Is Nothing Then Exit Select
                 Dim fx As New FXForms.DILocalOrder
                 fx.Show(Me)
                 ' The order form is locked to the focused customer in the same way.

@@ -55,10 +55,10 @@ Public Class IniFiles
     End Sub
     Default Property FileName(ByVal strFilename As String) As String
         Get
-            Return strFilename
+            Return Me.strFilename
         End Get
         Set(ByVal Value As String)
-            strFilename = Value
+            Me.strFilename = Value
         End Set
     End Property
 

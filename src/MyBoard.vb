@@ -27,7 +27,7 @@ Public Class MyBoard : Inherits BindingList(Of UI.UIBoardItem)
                 ' Blank entries are skipped, including the trailing ones left by the extra line
                 ' break that Save writes.
                 If Not String.IsNullOrEmpty(itm.Trim) Then
-                    Dim ni As New UI.UIBoardItem(itm)
+                    Dim ni As New UI.UIBoardItem(itm.Trim)
                     Me.Add(ni)
                 End If
             Next

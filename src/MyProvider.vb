@@ -202,6 +202,8 @@ Public Class MyFriends
     Protected Overridable Shadows Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                timer.Dispose()
+                RemoveHandler Socket.ClientStatusRecived, AddressOf StatusRecived
                 timer = Nothing
             End If
         End If

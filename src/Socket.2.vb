@@ -333,6 +333,9 @@ Public Class SocketOrder
         If Not Program.Trade Then
             SendResponse(AccId, rf, 0, OrderCode.TradeClose, 0, 0)
             Return False
+        ElseIf p Is Nothing OrElse acc Is Nothing Then
+            SendResponse(AccId, rf, 0, OrderCode.Reject, 0, 0)
+            Return False
         ElseIf acc.OrderCheck(p.ActiveParity, CType(OrderType, OrderType), Amount) = False Then
             SendResponse(AccId, rf, 0, OrderCode.LimitExceeded, 0, 0)
             Return False

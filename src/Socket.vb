@@ -65,10 +65,13 @@ Public Class Socket
     End Sub
 
     Shared Sub ReConnect()
-        ' Does nothing after Close or while connected. Assigning the WithEvents field moves the
-        ' YeniMesajAlindi handler to the new client.
+        ' Does nothing after Close or while connected. The old client is disconnected first, and
+        ' assigning the WithEvents field moves the YeniMesajAlindi handler to the new client.
         If Not IsConnected And Not _Close Then
-
+            If Not Istemci Is Nothing Then
+                Istemci.BaglantiyiKes()
+                Istemci.Dispose()
+            End If
             _Istemci = New ASMESIstemcisi(Program.Server.DPEServer, Program.Server.PortNo, Program.SocketKey)
             If Not Istemci.Baglan() Then
                 IsConnected = False
@@ -326,7 +329,7 @@ Public Class Socket
             ' "C" updates the buy, sell and blocked flags of matching providers, and "R" removes
             ' them.
             If Mode = "C" Then
-                For Each p In SOLVETOR.Providers
+                For Each p In SOLVETOR.Providers.ToList()
 
                     If p.ProviderId = ProviderId Then
                         p.IsSell = IsSell

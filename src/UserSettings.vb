@@ -8,7 +8,7 @@ Public Class UserSettings
         Program.Setting.LastPassword = Program.Member.Password
 
         settings.WriteStr("Login", "UserName", LastUserName)
-        settings.WriteStr("Login", "Password", Crypto.Encrypt(LastPassword))
+        settings.WriteStr("Login", "Password", If(Remember, Crypto.Encrypt(LastPassword), ""))
         settings.WriteStr("Login", "Server", ServerID)
         settings.WriteStr("Login", "SkinName", SkinName)
         settings.WriteStr("Login", "Remember", Remember.ToString)

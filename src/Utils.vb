@@ -28,7 +28,8 @@ Public Class Utils
 
     Public Shared Function ToNumeric(ByVal Value As String) As Double
         ' Val always reads '.' as the decimal point, whatever the culture. "1,5" gives 1.5, and
-        ' text without digits gives 0.
+        ' text without digits gives 0. Beside a '.', a ',' groups thousands: "1,000.50" gives 1000.5.
+        If InStr(Value, ".") > 0 Then Value = Replace(Value, ",", "")
         Return Val(Replace(Value, ",", "."))
     End Function
 
@@ -75,7 +76,7 @@ Public Class Utils
             ' Any format condition on these four columns leaves Buy and Sell uncoloured, so the
             ' condition's colours are not overridden.
             For Each item As StyleFormatCondition In View.FormatConditions
-                If item.Column.FieldName = "BuyPrice" Or item.Column.FieldName = "SellPrice" Or item.Column.FieldName = "Buy" Or item.Column.FieldName = "Sell" Then
+                If item.Column IsNot Nothing AndAlso (item.Column.FieldName = "BuyPrice" Or item.Column.FieldName = "SellPrice" Or item.Column.FieldName = "Buy" Or item.Column.FieldName = "Sell") Then
                     Exit Sub
                 End If
             Next

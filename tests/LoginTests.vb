@@ -57,6 +57,14 @@ Public Class LoginTests
                 Assert.Equal({"1001", "5002", "5678"}, {f.TxtServer.Text, f.TxtUserName.Text, f.TxtPassword.Text})
                 Assert.True(f.ChkRemember.Checked)
             End Using
+            ' With Remember off, the password is not kept for the next start.
+            Using f = Open("1001")
+                f.ChkRemember.Checked = False
+                f.TxtUserName.Text = "5002" : f.TxtPassword.Text = "5678" : f.BtnLogin.PerformClick()
+            End Using
+            Program.Setting = New UserSettings
+            Program.Setting.Read()
+            Assert.True(String.IsNullOrEmpty(Program.Setting.LastPassword))
         End Using
     End Sub
 

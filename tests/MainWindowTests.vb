@@ -274,6 +274,16 @@ Public Class MainWindowTests
         Dim f = Trader.My.MyProject.Forms.DFSimpleForm
         f.Show()
         Assert.True(Pump.WaitFor(Function() f.LblStatus.Text = "Connected"))
+        ' The link's state comes on the socket's threads and is shown on the form's.
+        Dim threads As New List(Of Integer)
+        AddHandler f.LblStatus.TextChanged, Sub()
+                                                SyncLock threads
+                                                    threads.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+                                                End SyncLock
+                                            End Sub
+        Threading.Tasks.Task.Run(Sub() f.ConnectionChanged(False)).Wait()
+        Assert.True(Pump.WaitFor(Function() f.LblStatus.Text = "Disconnected"))
+        Assert.All(threads, Sub(id) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, id))
         ' Both provider tabs grouped: the group column first, rows in its order.
         Assert.Equal("Category", CType(Dgv(f.GridProviders).Columns(0).Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName)
         Assert.Equal("Valor", CType(Dgv(f.GridProvidersT).Columns(0).Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName)
@@ -293,6 +303,14 @@ Public Class MainWindowTests
         Assert.True(f.TopMost)
         f.Close()
         Assert.True(Pump.WaitFor(Function() Program.Closed))
+    End Sub
+
+    <Fact>
+    Public Sub ClosedGridLeavesTheSharedRefresh()
+        Dim g As New Trader.GridControl
+        g.Dispose()
+        Dim handlers = CType(GetType(Trader.GridControl).GetField("RefreshDataEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), [Delegate])
+        Assert.True(handlers Is Nothing OrElse Not handlers.GetInvocationList.Any(Function(h) h.Target Is g))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

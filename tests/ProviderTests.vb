@@ -213,7 +213,10 @@ Public Class ProviderTests
                 Dim cancelled As Boolean
                 OnShown(Of DFPano)(Sub(f)
                                        f.CmbParite.Text = "USDTRY" : f.TxtCode.Text = "USD" : f.TxtDescription.Text = "Dolar"
-                                       f.TxtFactor.Text = "1" : f.TxtAFormul.Text = "0.05" : f.TxtSFormul.Text = "0.07"
+                                       f.TxtFactor.Text = "1" : f.TxtAFormul.Text = "x" : f.TxtSFormul.Text = "0.07"
+                                       f.SimpleButton1.PerformClick()
+                                       Assert.Contains("Kayıt Edilemedi", Pump.LastMessage)
+                                       f.TxtAFormul.Text = "0.05"
                                        f.SimpleButton1.PerformClick()
                                        Assert.True(f.Visible)
                                        f.SimpleButton2.PerformClick()
@@ -261,6 +264,12 @@ Public Class ProviderTests
             Dim g As GridCustomer = m.DockManager1.Panels.Cast(Of DevExpress.XtraBars.Docking.DockPanel).Single.Controls.OfType(Of GridCustomer).Single
             Using g.FindForm
                 Assert.Equal(1, g.View.RowCount)
+                ' Payment and order need a customer row.
+                g.View.FocusedRowHandle = -1
+                Menu(g, "BtnPayment")
+                Menu(g, "BtnNewOrder")
+                Assert.Empty(Application.OpenForms.OfType(Of DILocalPayment))
+                Assert.Empty(Application.OpenForms.OfType(Of DILocalOrder))
 
                 OnShown(Of DFCustomer)(Sub(f)
                                            f.TxtCompanyName.Text = "Çarşı Döviz" : f.TxtCity.Text = "İZMİR"
@@ -273,7 +282,12 @@ Public Class ProviderTests
 
                 Menu(g, "BtnNewOrder", row)
                 Dim o = Application.OpenForms.OfType(Of DILocalOrder).Single
-                o.CmbIslem.SelectedIndex = 0 : o.CmbParite.EditValue = 3 : o.TxtMiktar.Text = "100" : o.TxtFiyat.Text = "32.5"
+                ' The price follows the side, and leaving the total before a quantity keeps it.
+                o.CmbParite.EditValue = 3 : o.CmbIslem.SelectedIndex = 1
+                Assert.Equal(SOLVETOR.Parities.ItemAt(3).Sell, CDec(o.TxtFiyat.EditValue))
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.TxtTutar, {EventArgs.Empty})
+                Assert.Equal(SOLVETOR.Parities.ItemAt(3).Sell, CDec(o.TxtFiyat.EditValue))
+                o.CmbIslem.SelectedIndex = 0 : o.TxtMiktar.Text = "100" : o.TxtFiyat.Text = "32.5"
                 o.BtnSave.PerformClick()
                 o.SimpleButton2.PerformClick()
                 Menu(g, "BtnPayment", row)
@@ -351,6 +365,21 @@ Public Class ProviderTests
         End Using
     End Sub
     <Fact>
+    Public Sub ClientInfoWithoutItsMemberRecordKeepsTheSettings()
+        Using s = Begin()
+            Pump.Messages.Clear()
+            Using f As New DFClientInfo(New Trader.UI.UIClient With {.ClientId = 999, .Teminat = 1234D})
+                f.Show()
+                Assert.True(Pump.WaitFor(Function() f.Visible))
+                Assert.Equal(1234D, CDec(f.TxtTeminat.EditValue))
+                f.TxtTeminat.Text = "x"
+                f.SimpleButton1.PerformClick()
+                Assert.True(Pump.WaitFor(Function() Pump.Messages.Exists(Function(m) m.Contains("Kayıt Edilemedi"))))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GroupRemovalReachesOnlyThatProvidersQuotes()
         Using s As New StandIn
             ' A second provider with a group and a product for the sample trader.
@@ -366,8 +395,10 @@ Public Class ProviderTests
             Assert.Equal({1, p2.Id}, SOLVETOR.Providers.Select(Function(p) p.ProviderId).Distinct.OrderBy(Function(x) x).ToArray)
             Using provider As New RawMember(s, 1)
                 Assert.True(provider.IsOnline(2, True))
+                SOLVETOR.Providers.AllowRemove = True
                 provider.Send(HIK.ASMES.CommandType.GroupChanged, "R|1|0|0|0|2")
                 Assert.True(Pump.WaitFor(Function() Not SOLVETOR.Providers.ToList.Exists(Function(p) p.ProviderId = 1)))
+                Assert.True(SOLVETOR.Providers.AllowRemove)
             End Using
             Assert.True(SOLVETOR.Providers.ToList.Exists(Function(p) p.ProviderId = p2.Id))
         End Using

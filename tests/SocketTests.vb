@@ -87,6 +87,21 @@ Public Class SocketTests
     End Sub
 
     <Fact>
+    Public Sub ReconnectDropsTheOldLink()
+        Using s As New StandIn
+            Dim m = Connect()
+            Dim old = Socket.Istemci
+            ' A ping without a member fails, as the timer's does while the link is down.
+            Program.Member = Nothing
+            Socket.PingServer()
+            Program.Member = m
+            Assert.NotSame(old, Socket.Istemci)
+            Assert.False(old.IsConnected)
+            Socket.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EmptyOrBarLedArgumentsParse()
         Assert.Equal({""}, New SocketMessage("{7}").arg)
         Assert.Equal({"|b"}, New SocketMessage("{12}|b").arg)

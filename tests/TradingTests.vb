@@ -121,10 +121,61 @@ Public Class TradingTests
         Socket.Close()
     End Sub
 
+    <Fact>
+    Public Sub MarketOrderKeepsTheLimitWhenTheMemberCurrencyHasNoRate()
+        BeginAs("5002", "5678")
+        Program.Member.Currency = "XXX"
+        Dim f As New FXForms.DFMarketOrder(SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1))
+        f.Show()
+        Click(f.txt2)
+        Assert.True(Pump.WaitFor(Function() f.BtnBuy.Enabled))
+        ' 500,000 EUR costs more than the 100,000 limit.
+        Click(f.txt7)
+        Assert.False(f.BtnBuy.Enabled)
+        f.Close()
+        Socket.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SpreadIsTheGapBetweenTheQuotes()
+        BeginAs("5002", "5678")
+        Dim quote = SOLVETOR.Providers.ToList.Find(Function(p) p.ProductId = 1)
+        Assert.NotEqual(0D, quote.SellMarj)
+        Assert.Equal(quote.Sell - quote.Buy, quote.Spread)
+        Dim product As New UIProduct With {.ParityId = 1, .BuyMarj = -0.0003D, .SellMarj = 0.0003D}
+        Assert.Equal(product.Sell - product.Buy, product.Spread)
+        Socket.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OpenPositionsTakeOrdersOnlyAndShowEachMerge()
+        BeginAs("5001", "1234")
+        Dim open As New OpenOrders(Nothing)
+        Dim changed As New List(Of Integer)
+        AddHandler open.ListChanged, Sub(s, e)
+                                         If e.ListChangedType = ComponentModel.ListChangedType.ItemChanged Then changed.Add(e.NewIndex)
+                                     End Sub
+        open.Add(New UITransaction With {.TransType = TransactionType.YEREL, .AccountId = 1, .ClientId = 5, .ParityId = 1, .Amount = 100, .Price = 1.1D})
+        Assert.Empty(open)
+        For i = 1 To 2
+            open.Add(New UITransaction With {.TransType = TransactionType.EMIR, .AccountId = 2, .ClientId = 1, .ParityId = 1, .OrderType = OrderType.ALIS, .Amount = 100, .Price = 1.1D})
+        Next
+        Assert.Equal(200.0, open.Single.Amount, 6)
+        Assert.Equal({0}, changed.ToArray)
+        Socket.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AmountsWithThousandsSeparatorsReadWhole()
+        ' As the program's culture writes them; a lone comma stays the decimal point.
+        Assert.Equal(1000.5, Utils.ToNumeric("1,000.50"))
+        Assert.Equal(1.5, Utils.ToNumeric("1,5"))
+    End Sub
+
     ''' <summary>Serves a raw trader's order; returns the OrderResponse args after the relay's rewrite.</summary>
-    Private Function Serve(ByVal trader As RawMember, ByVal type As Integer, ByVal amount As String) As String()
+    Private Function Serve(ByVal trader As RawMember, ByVal type As Integer, ByVal amount As String, Optional ByVal product As Integer = 1) As String()
         Dim ref = Guid.NewGuid.ToString("N").Substring(0, 8)
-        trader.Send("{12}" & ref & "|2|1|0|" & type & "|1|" & amount & "|raw")
+        trader.Send("{12}" & ref & "|2|1|0|" & type & "|" & product & "|" & amount & "|raw")
         Dim r = trader.Take(HIK.ASMES.CommandType.OrderResponse)
         Assert.Equal(ref, r(0))
         Return r
@@ -158,6 +209,7 @@ Public Class TradingTests
             Program.Trade = False
             Assert.Equal(CInt(OrderCode.TradeClose).ToString, Serve(trader, 0, "10000")(2))
             Program.Trade = True
+            Assert.Equal(CInt(OrderCode.Reject).ToString, Serve(trader, 0, "5000", 99)(2))
             Assert.Equal(CInt(OrderCode.LimitExceeded).ToString, Serve(trader, 0, "500000")(2))
             acc.IsBuy = False
             Assert.Equal(CInt(OrderCode.BuyClose).ToString, Serve(trader, 0, "5000")(2))
@@ -247,6 +299,9 @@ Public Class TradingTests
         Dim f As New DFOflineOrder
         f.Show()
         Assert.True(Pump.WaitFor(Function() f.TxtPrice.Text <> ""))
+        f.TxtAmount.EditValue = 5000
+        f.TxtPrice.Text = "abc"
+        Assert.False(f.BtnSell.Enabled)
         Dim before = Booked(-1, "USD", True)
         f.TxtAmount.EditValue = 5000
         f.TxtPrice.EditValue = 1.1

@@ -43,15 +43,17 @@ Public Class DFClientInfo
 
         If (Client IsNot Nothing) Then
             Try
-                ' If the member fetch failed, Account is Nothing and this block throws, so none of
-                ' the settings below get loaded. They keep the designer zeros.
-                With Account
-                    TxtFirma.Text = .CompanyName
-                    TxtYetkili.Text = .Person
-                    TxtSehir.Text = .City
-                    TxtCepTelefonu.Text = .Mobile
-                    TxtIsTelefonu.Text = .Phone
-                End With
+                ' If the member fetch failed, Account is Nothing and the contact fields stay empty;
+                ' the settings below are loaded all the same.
+                If Account IsNot Nothing Then
+                    With Account
+                        TxtFirma.Text = .CompanyName
+                        TxtYetkili.Text = .Person
+                        TxtSehir.Text = .City
+                        TxtCepTelefonu.Text = .Mobile
+                        TxtIsTelefonu.Text = .Phone
+                    End With
+                End If
                 CmbFiyatGrubu.EditValue = Client.GroupId
                 TxtTeminat.EditValue = Client.Teminat
                 txtkaldirac.EditValue = Client.Factor
@@ -97,7 +99,7 @@ Public Class DFClientInfo
                     End If
                 End Using
             Catch ex As Exception
-
+                MessageBox.Show("Client Bilgileri Kayıt Edilemedi." & vbNewLine & "(" & ex.Message & ")", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End If
 

@@ -225,9 +225,9 @@ Public Class DFMarketOrder
     End Property
 
     ''' <summary>
-    ''' Factor from the quote currency (CurrencyB) into the member's currency. TL counts as 1;
-    ''' otherwise it is that currency's Buy rate over the member currency's Buy rate. Example: 30 /
-    ''' 35 = 0.857. A zero rate gives 1; a failed lookup leaves 0.
+    ''' Factor from the quote currency (CurrencyB) into the member's currency. TL counts as 1 on
+    ''' either side; otherwise it is that currency's Buy rate over the member currency's Buy rate.
+    ''' Example: 30 / 35 = 0.857. A zero or missing rate gives 1.
     ''' </summary>
     ReadOnly Property ProductPrice() As Double
         Get
@@ -248,8 +248,16 @@ Public Class DFMarketOrder
                                 End If
                             End If
 
-                            Dim Temp2 As Double = (From f As UIParity In SOLVETOR.Parities
-                                                 Where f.Code = Program.Member.Currency).ToList.Find(Function(f As UIParity) True).Buy
+                            Dim Temp2 As Double = 0
+                            If Program.Member.Currency = "TL" Then
+                                Temp2 = 1
+                            Else
+                                Dim m As UIParity = (From f As UIParity In SOLVETOR.Parities
+                                                     Where f.Code = Program.Member.Currency).ToList.Find(Function(f As UIParity) True)
+                                If m IsNot Nothing Then
+                                    Temp2 = m.Buy
+                                End If
+                            End If
 
                             If Temp2 <> 0 And Temp <> 0 Then
                                 RET = Temp / Temp2
@@ -364,6 +372,7 @@ Public Class DFMarketOrder
 
     Public Sub BuyOrderClick() Handles BtnBuy.Click
         Try
+            If SocketOrder IsNot Nothing Then SocketOrder.Dispose()
             SocketOrder = New SocketOrder
             With SocketOrder
                 .ClientId = Product.ProviderId
@@ -388,6 +397,7 @@ Public Class DFMarketOrder
 
     Public Sub SellOrderClick() Handles BtnSell.Click
         Try
+            If SocketOrder IsNot Nothing Then SocketOrder.Dispose()
             SocketOrder = New SocketOrder
             With SocketOrder
                 .ClientId = Product.ProviderId
@@ -451,7 +461,7 @@ Public Class DFMarketOrder
                 LblMessage.ForeColor = DevExpress.Skins.CommonColors.GetCriticalColor(DevExpress.LookAndFeel.UserLookAndFeel.Default)
             End If
 
-            ShowInfo = True
+            If Not IsDisposed Then ShowInfo = True
         Else
             Invoke(New MethodInvoker(Sub() OrderResponse(Ord)))
         End If

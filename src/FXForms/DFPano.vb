@@ -52,7 +52,9 @@ Public Class DFPano
                 SOLVETOR.MyBoard.Save()
             End If
         Catch ex As Exception
-
+            ' A new item that failed before it was added is made again on the next click.
+            If Not SOLVETOR.MyBoard.Contains(Product) Then Product = Nothing
+            MessageBox.Show("Bilgileriniz Kayıt Edilemedi." & vbNewLine & "(" & ex.Message & ")", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

@@ -47,11 +47,12 @@ Public Class DFProduct
             If isNew Then
                 SOLVETOR.Products.AllowNew = True
                 SOLVETOR.Products.Add(Product)
-                SOLVETOR.Products.AllowNew = True
+                SOLVETOR.Products.AllowNew = False
             End If
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
+            MessageBox.Show("Bilgileriniz Kayıt Edilemedi." & vbNewLine & "(" & ex.Message & ")", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

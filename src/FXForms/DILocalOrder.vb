@@ -22,7 +22,7 @@ Public Class DILocalOrder
         DateEdit1.DateTime = Now
     End Sub
 
-    Sub ParityChanged() Handles CmbParite.EditValueChanged
+    Sub ParityChanged() Handles CmbParite.EditValueChanged, CmbIslem.SelectedIndexChanged
         If SOLVETOR.Parities.ItemAt(CmbParite.EditValue) IsNot Nothing Then
             ' Index 0 is ALIS, so a buy takes the parity's buy rate.
             If CmbIslem.SelectedIndex = 0 Then
@@ -44,7 +44,7 @@ Public Class DILocalOrder
             ' Editing the total derives the price back: 1,234.56 / 1,000 = 1.23456. The zero check
             ' avoids dividing by zero.
             TxtFiyat.EditValue = TxtTutar.EditValue / TxtMiktar.EditValue
-        Else
+        ElseIf TxtMiktar.EditValue <> 0 Then
             TxtFiyat.EditValue = 0
         End If
     End Sub

@@ -41,6 +41,7 @@ Public Class DILocalPayment
                 CmbMusteri.Properties.DataSource = (From i As FXCustomer In SOLVETOR.Customers Select New With {.Id = i.Id, .CompanyName = i.CompanyName})
                 CmbMusteri.Properties.DisplayMember = "CompanyName"
                 CmbMusteri.Properties.ValueMember = "Id"
+                CmbMusteri.Properties.PopulateColumns()
                 If CmbMusteri.Properties.Columns("Id") IsNot Nothing Then
                     CmbMusteri.Properties.Columns("Id").Visible = False
                 End If

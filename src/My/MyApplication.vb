@@ -9,13 +9,16 @@ Partial Class MyApplication
     End Sub
     ''' <summary>
     ''' Runs only after normal probing fails to find an assembly. Matching is on the simple name
-    ''' alone, so any requested version, culture or public key is accepted. An unlisted name returns
-    ''' Nothing, and the runtime raises its usual load failure.
+    ''' alone, so any requested version, culture or public key is accepted. A library already loaded
+    ''' is handed back rather than loaded again. An unlisted name returns Nothing, and the runtime
+    ''' raises its usual load failure.
     ''' </summary>
     Private Function ResolveAssemblies(ByVal sender As Object, ByVal e As ResolveEventArgs) As Assembly
         Dim ReferenceAssembly As Assembly = Nothing
         Dim an As New AssemblyName(e.Name)
-        If an.Name = "ASMESLIB" Then
+        ReferenceAssembly = Array.Find(AppDomain.CurrentDomain.GetAssemblies(), Function(a) a.GetName().Name = an.Name)
+        If ReferenceAssembly IsNot Nothing Then
+        ElseIf an.Name = "ASMESLIB" Then
             ReferenceAssembly = Assembly.Load(My.Resources.ASMESLIB)
         ElseIf an.Name = "DevExpress.BonusSkins.v14.1" Then
             ReferenceAssembly = Assembly.Load(My.Resources.DevExpress_BonusSkins_v14_1)

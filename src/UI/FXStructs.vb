@@ -189,10 +189,9 @@ Public Class UIProduct : Implements IDisposable
     End Property
     Public ReadOnly Property Spread As Decimal
         Get
-            ' Each margin is added once inside Buy and Sell and again here. For example, SellPrice
-            ' 1.2010, BuyPrice 1.2000 and margins of ±0.0005 give Sell 1.2015 and Buy 1.1995, so
-            ' Spread is 1.2020 - 1.1990 = 0.0030.
-            Return (Sell + _SellMarj) - (Buy + _BuyMarj)
+            ' Each margin is already inside Buy and Sell. For example, SellPrice 1.2010, BuyPrice
+            ' 1.2000 and margins of ±0.0005 give Sell 1.2015 and Buy 1.1995, so Spread is 0.0020.
+            Return Sell - Buy
         End Get
     End Property
     Private _GroupActive As Boolean
@@ -368,14 +367,17 @@ Public Class UIProduct : Implements IDisposable
         If propertyName = "TDay" Then _Valor = GetDate()
 
         If propertyName = "ParityId" Then
-            ' The parity is matched by Id in SOLVETOR.Parities. If no match is found, _ParityFound and
-            ' _ActiveParity keep whatever they held before.
+            ' The parity is matched by Id in SOLVETOR.Parities. If no match is found, the product
+            ' has no active parity.
             Dim i As Integer = SOLVETOR.Parities.ToList().FindIndex(Function(f As UIParity) f.Id = _ParityId)
             If i > -1 Then
                 _ParityFound = True
                 ' Assigning this WithEvents field moves the Refresh handler onto the new parity's
                 ' PropertyChanged.
                 _ActiveParity = SOLVETOR.Parities(i)
+            Else
+                _ParityFound = False
+                _ActiveParity = Nothing
             End If
         End If
         OnPropertyChanged(propertyName)
@@ -570,9 +572,8 @@ Public Class UIProvider : Implements IDisposable
     End Property
     Public ReadOnly Property Spread As Decimal
         Get
-            ' Uses the zero-guarded Buy and Sell, so with no prices the result is SellMarj minus
-            ' BuyMarj.
-            Return (Sell + _SellMarj) - (Buy + _BuyMarj)
+            ' Uses the zero-guarded Buy and Sell, so with no prices the result is 0.
+            Return Sell - Buy
         End Get
     End Property
     <Browsable(True)>

@@ -18,8 +18,7 @@ Public Class OpenOrders : Inherits BindingList(Of OrderItem)
         Dim newItm = New OrderItem
         Dim Amount As Double
         Dim Total As Double
-        ' Any other transaction type still reaches the merge below with a blank item: ClientId 0,
-        ' ParityId 0 and zero amounts.
+        ' Any other transaction type adds no row.
         If Order.TransType = TransactionType.EMIR Then
             Amount = Order.Amount
             Total = Order.Total
@@ -56,7 +55,8 @@ Public Class OpenOrders : Inherits BindingList(Of OrderItem)
             End If
             newItm.Amount = Amount
             newItm.Total = Total
-
+        Else
+            Exit Sub
         End If
         ' Merging by parity and client lets opposite orders cancel each other out in Amount and
         ' Total.
@@ -65,6 +65,7 @@ Public Class OpenOrders : Inherits BindingList(Of OrderItem)
         If index >= 0 Then
             Item(index).Amount += newItm.Amount
             Item(index).Total += newItm.Total
+            ResetItem(index)
         Else
             MyBase.Add(newItm)
         End If

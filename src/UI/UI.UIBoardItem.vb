@@ -28,6 +28,7 @@ Public Class UIBoardItem
             ' If no MetaPrice has this code, Parity becomes Nothing and Buy, Sell and LastUpdate
             ' stop updating.
             Parity = SOLVETOR.Meta.ToList.Find(Function(f) f.Code = _MetaCode)
+            PriceChanged()
         End Set
     End Property
 
@@ -185,6 +186,8 @@ Public Class UIBoardItem
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                RemoveHandler SOLVETOR.Meta.ListChanged, AddressOf OnMetaChanged
+                Parity = Nothing
             End If
         End If
         Me.disposedValue = True

@@ -171,8 +171,10 @@ Public Class UITransaction
                 Transaction.Price = CDec(AskPrice)
                 Transaction.StatusId = OrderStatus.Tamamlandı
                 HedgeOrder(AccountId, CStr(OrderTn), BidPrice)
+                Return True
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
         End Try
     End Function
