@@ -737,6 +737,9 @@ Public Class UIProvider : Implements IDisposable
                 ' This replaces the instance created on the line above. The WithEvents handler
                 ' ParityChanged ends up bound to the shared SOLVETOR.Parities entry.
                 _ActiveParity = SOLVETOR.Parities(i)
+            Else
+                _ParityFound = False
+                _ActiveParity = Nothing
             End If
         End If
         OnPropertyChanged(propertyName)
