@@ -114,7 +114,8 @@ Public Class StandIn
         End Try
         File.Delete(DataFile)
         ' Program.Close and Terminate end the program's process; the next test starts as a new
-        ' process would, with Socket not closed.
+        ' process would: without the link and ping timer of this one, and with Socket not closed.
+        Trader.Socket.Close()
         GetType(Trader.Socket).GetField("_Close", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, False)
     End Sub
 End Class
