@@ -17,8 +17,8 @@ Partial Class MyApplication
         Dim ReferenceAssembly As Assembly = Nothing
         Dim an As New AssemblyName(e.Name)
         ReferenceAssembly = Array.Find(AppDomain.CurrentDomain.GetAssemblies(), Function(a) a.GetName().Name = an.Name)
-        If ReferenceAssembly IsNot Nothing Then
-        ElseIf an.Name = "ASMESLIB" Then
+        If ReferenceAssembly IsNot Nothing Then Return ReferenceAssembly
+        If an.Name = "ASMESLIB" Then
             ReferenceAssembly = Assembly.Load(My.Resources.ASMESLIB)
         ElseIf an.Name = "DevExpress.BonusSkins.v14.1" Then
             ReferenceAssembly = Assembly.Load(My.Resources.DevExpress_BonusSkins_v14_1)
