@@ -48,7 +48,7 @@ Public Class DFOflineOrder
             .AccountId = Program.AccountId,
             .ClientId = -1,
             .Valor = DateEdit1.DateTime,
-            .TransType = 0,
+            .TransType = TransactionType.EMIR,
             .OrderType = OrderType,
             .ParityId = parity.Id,
             .Parity = parity.Code,
@@ -59,7 +59,7 @@ Public Class DFOflineOrder
             .CurrencyB = parity.CurrencyB,
             .Description = TxtDescription.Text,
             .IpAddress = "Localhost",
-            .StatusId = 1
+            .StatusId = OrderStatus.Tamamlandı
             }
             Dim orderid = proxy.SendOrder(order)
             ' Only a positive id counts as accepted. Otherwise the dialog stays open so the user

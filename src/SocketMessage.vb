@@ -251,7 +251,7 @@ Public Class SocketOrder
                         tr.Price = Me.Price
                         tr.Currency = p.ActiveParity.CurrencyB
                         tr.Description = Description
-                        tr.StatusId = CType(IIf(Response = Trader.OrderCode.Pending, 0, 1), OrderStatus)
+                        tr.StatusId = CType(IIf(Response = Trader.OrderCode.Pending, OrderStatus.Bekliyor, OrderStatus.Tamamlandı), OrderStatus)
                         SOLVETOR.Orders.Add(tr)
                     Else
                         SOLVETOR.Orders.Read()
@@ -347,7 +347,7 @@ Public Class SocketOrder
             Return False
         Else
             If Not p Is Nothing AndAlso Not p.ActiveParity Is Nothing AndAlso Not acc Is Nothing Then
-                Dim rate As Double = CDbl(IIf(OrderType = 1, p.Buy, p.Sell))
+                Dim rate As Double = CDbl(IIf(OrderType = Trader.OrderType.Sell, p.Buy, p.Sell))
                 Dim ordId As Integer = OrderSave(AccId, TransType, OrderType, p, Amount, rate, Description, _
                                                  ipAddress, CType(IIf(acc.CheckOrder, OrderStatus.Bekliyor, OrderStatus.Tamamlandı), OrderStatus))
                 If ordId > 0 And rate <> 0 Then

@@ -376,9 +376,8 @@ Public Class DFMarketOrder
             SocketOrder = New SocketOrder
             With SocketOrder
                 .ClientId = Product.ProviderId
-                ' OrderType 0 is buy and 1 is sell; TransType is 0 for both.
-                .OrderType = 0
-                .TransType = 0
+                .OrderType = Trader.OrderType.Buy
+                .TransType = TransactionType.EMIR
                 .ProductId = Product.ProductId
                 ' The amount is sent as entered; Marj only changes the button captions.
                 .Amount = CDbl(TxtAmount.EditValue)
@@ -401,8 +400,8 @@ Public Class DFMarketOrder
             SocketOrder = New SocketOrder
             With SocketOrder
                 .ClientId = Product.ProviderId
-                .OrderType = 1
-                .TransType = 0
+                .OrderType = Trader.OrderType.Sell
+                .TransType = TransactionType.EMIR
                 .ProductId = Product.ProductId
                 .Amount = CDbl(TxtAmount.EditValue)
                 .Description = TxtDescription.Text

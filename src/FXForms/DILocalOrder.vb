@@ -61,7 +61,7 @@ Public Class DILocalOrder
             r.ClientId = CmbMusteri.EditValue
             r.Valor = DateEdit1.DateTime
             r.IsCustomer = True
-            r.TransType = 1
+            r.TransType = TransactionType.YEREL
             ' Sends the list index, so 0 means ALIS and 1 means SATIS.
             r.OrderType = CmbIslem.SelectedIndex
             r.ParityId = CmbParite.EditValue

@@ -57,7 +57,7 @@ Public Class DILocalPayment
             o.Valor = DateEdit1.DateTime
             ' Index 1 is MUSTERI, matching the item order set in the designer.
             o.IsCustomer = CmbHesapTipi.SelectedIndex = 1
-            o.TransType = 2
+            o.TransType = TransactionType.TAHSILAT
             ' The index of CmbIslem is sent as the order type, so GIRIS sends 0 and CIKIS sends 1;
             ' reordering its items changes what is sent.
             o.OrderType = CmbIslem.SelectedIndex

@@ -166,7 +166,7 @@ Public Class UITransaction
             ' so the ticket is left alone and no second hedge is sent.
             Dim Eslenmis = SOLVETOR.Orders.ToList.Find(Function(f) f.TicketNo = OrderTn And f.ClientId = -1)
             If Eslenmis IsNot Nothing Then
-            ElseIf UpdateStatus(Transaction.AccountId, Transaction.OrderId, CStr(OrderTn), AskPrice, 1) Then
+            ElseIf UpdateStatus(Transaction.AccountId, Transaction.OrderId, CStr(OrderTn), AskPrice, OrderStatus.Tamamlandı) Then
                 Transaction.TicketNo = OrderTn
                 Transaction.Price = CDec(AskPrice)
                 Transaction.StatusId = OrderStatus.Tamamlandı
@@ -184,7 +184,7 @@ Public Class UITransaction
             websrv.AuthHeaderValue = Program.Authentication
             ' Clients are notified only after the service stores the status. If the service
             ' refuses, only the timeout sound plays and the function returns False.
-            If websrv.SetStatus(OrderId, CInt(TicketNo), Price, 1) Then
+            If websrv.SetStatus(OrderId, CInt(TicketNo), Price, OrderStatus.Tamamlandı) Then
                 Using client As New SocketMessage
                     client.Command = CommandType.OrderStatusChanged
                     client.arg = {AccountId.ToString, OrderId.ToString, StatusId.ToString, Price.ToString}
@@ -216,10 +216,10 @@ Public Class UITransaction
         Using websrv As New FXData
             websrv.AuthHeaderValue = Program.Authentication
             ' ClientId -1 marks the order as a hedge, which is how ReciveMetaTicket recognises it.
-            Dim InstOrder As New FXOrder With {.AccountId = Program.AccountId, .ClientId = -1, .Valor = Now, .TransType = 0, .OrderType = CInt(OrderType), _
+            Dim InstOrder As New FXOrder With {.AccountId = Program.AccountId, .ClientId = -1, .Valor = Now, .TransType = UI.TransactionType.EMIR, .OrderType = CInt(OrderType), _
                                                .ParityId = FxParity.Id, .Parity = FxParity.Code, .CurrencyA = FxParity.CurrencyA, _
                                                .Amount = CDec(Amount), .Factor = FxParity.Factor, .Price = CDec(Price), .CurrencyB = FxParity.CurrencyB, _
-                                               .Description = TicketNo.Trim, .IpAddress = "Localhost", .StatusId = 1, .TicketNo = CInt(TicketNo)}
+                                               .Description = TicketNo.Trim, .IpAddress = "Localhost", .StatusId = OrderStatus.Tamamlandı, .TicketNo = CInt(TicketNo)}
             Dim ResultOrderId = websrv.SendOrder(InstOrder)
             ' SendOrder returns the new order id, and a value of zero or less means the order was
             ' not stored.
