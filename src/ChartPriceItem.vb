@@ -82,11 +82,9 @@ Public Class ChartPriceItem
 
     ReadOnly Property Spread As Decimal
         Get
-            Dim N As Decimal
             ' Sell minus Buy rounded to 4 places. For example, Sell 1.10037 and Buy 1.1 give
             ' 0.0004.
-            N = Round(Me.Sell - Me.Buy, 4)
-            Return N
+            Return Round(Me.Sell - Me.Buy, 4)
         End Get
     End Property
 
@@ -94,7 +92,7 @@ Public Class ChartPriceItem
         ' Date uses the current culture's default format. Commas in prices become dots, so a price
         ' never adds an extra field separator.
         Return Me.Date.ToString & ";" &
-               (Me.Symbol & "").ToString & ";" &
+               Me.Symbol & ";" &
                Me.Buy.ToString.Replace(",", ".") & ";" &
                Me.Sell.ToString.Replace(",", ".")
     End Function

@@ -108,8 +108,7 @@ Public Class ChatForm
         chat.Message = Me.TxtMessage.Text
         ' Send returns True when the socket send succeeds. Otherwise the message is not added to
         ' the list.
-        Dim Result As Boolean = chat.Send
-        If Not Result Then
+        If Not chat.Send Then
             MessageBox.Show("Mesajınız Gönderilemedi." & _
                             " Lütfen internet ayarlarınızı kontrol ediniz.", "", _
                             MessageBoxButtons.OK, MessageBoxIcon.Information)

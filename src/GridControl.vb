@@ -227,7 +227,6 @@ Public Class GridControl
 
         Try
             If Not String.IsNullOrEmpty(NullText) Then
-                Dim View As DevExpress.XtraGrid.Views.Grid.GridView = DirectCast(sender, DevExpress.XtraGrid.Views.Grid.GridView)
                 Using format As New StringFormat()
                     format.Alignment = StringAlignment.Center
                     format.LineAlignment = StringAlignment.Center

@@ -64,15 +64,13 @@ Public Class IniFiles
 
     Public Function GetStr(ByVal Section As String, ByVal Key As String, ByVal [Default] As String) As String
 
-        Dim rc As Integer
         Dim intNumBytes As Integer
         Dim sBuffer As New StringBuilder(1024)
         Dim strResult As String = ""
 
         ' The return value counts the characters copied, without the closing null. A missing key
         ' yields the default, and values longer than 1023 characters are cut short.
-        rc = GetPrivateProfileString(Section, Key, [Default], sBuffer, sBuffer.Capacity, strFilename)
-        intNumBytes = rc
+        intNumBytes = GetPrivateProfileString(Section, Key, [Default], sBuffer, sBuffer.Capacity, strFilename)
 
         If intNumBytes > 0 Then
             strResult = Strings.Left(sBuffer.ToString, intNumBytes)

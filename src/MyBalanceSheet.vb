@@ -41,77 +41,74 @@ Public Class MyBalanceSheet : Inherits BindingList(Of UI.UIPosition)
         Else
             SOLVETOR.OpenOrders.Add(Trans)
         End If
-        Dim Order = Trans
         Dim CustumerPoz As UI.UIPosition
         Dim ParirPoz As UI.UIPosition
         CustumerPoz = New UI.UIPosition
         ParirPoz = New UI.UIPosition
 
         ' Only EMIR transactions produce rows; any other type is recorded in SOLVETOR.OpenOrders only.
-        If Order.TransType = TransactionType.EMIR Then
-            Select Case Order.Direction
+        If Trans.TransType = TransactionType.EMIR Then
+            Select Case Trans.Direction
                 ' Booked under the account. SATIS credits Amount in CurrencyA and debits Total in
                 ' CurrencyB; ALIS swaps the two. Example: SATIS with Amount 100 and Total 3000
                 ' gives credit 100 in CurrencyA and debit 3000 in CurrencyB.
                 Case Direction.Gelen
-                    If Order.OrderType = OrderType.SATIS Then
-                        CustumerPoz.ClientId = Order.AccountId
-                        CustumerPoz.ClientName = Order.AccountName
+                    If Trans.OrderType = OrderType.SATIS Then
+                        CustumerPoz.ClientId = Trans.AccountId
+                        CustumerPoz.ClientName = Trans.AccountName
                         ' Currency codes are trimmed because rows only merge on exact Currency
                         ' equality.
                         CustumerPoz.Currency = Parity.CurrencyA.Trim()
-                        CustumerPoz.Credit = Order.Amount
-                        ParirPoz.ClientId = Order.AccountId
-                        ParirPoz.ClientName = Order.AccountName
+                        CustumerPoz.Credit = Trans.Amount
+                        ParirPoz.ClientId = Trans.AccountId
+                        ParirPoz.ClientName = Trans.AccountName
                         ParirPoz.Currency = Parity.CurrencyB.Trim()
-                        ParirPoz.Debit = Order.Total
+                        ParirPoz.Debit = Trans.Total
                         ' These calls go through the row overload above, so they merge with
                         ' existing rows and reach SOLVETOR.Pozitions.
                         Add(CustumerPoz)
                         Add(ParirPoz)
-                    ElseIf Order.OrderType = OrderType.ALIS Then
-                        CustumerPoz.ClientId = Order.AccountId
-                        CustumerPoz.ClientName = Order.AccountName
+                    ElseIf Trans.OrderType = OrderType.ALIS Then
+                        CustumerPoz.ClientId = Trans.AccountId
+                        CustumerPoz.ClientName = Trans.AccountName
                         CustumerPoz.Currency = Parity.CurrencyB.Trim()
-                        CustumerPoz.Credit = Order.Total
-                        ParirPoz.ClientId = Order.AccountId
-                        ParirPoz.ClientName = Order.AccountName
+                        CustumerPoz.Credit = Trans.Total
+                        ParirPoz.ClientId = Trans.AccountId
+                        ParirPoz.ClientName = Trans.AccountName
                         ParirPoz.Currency = Parity.CurrencyA.Trim()
-                        ParirPoz.Debit = Order.Amount
+                        ParirPoz.Debit = Trans.Amount
                         Add(CustumerPoz)
                         Add(ParirPoz)
                     End If
                 ' Booked under the counterparty with the sides mirrored: SATIS credits Total in
                 ' CurrencyB, ALIS credits Amount in CurrencyA.
                 Case Direction.Giden
-                    If Order.OrderType = OrderType.SATIS Then
-                        CustumerPoz.ClientId = Order.ClientId
-                        CustumerPoz.ClientName = Order.ClientName
+                    If Trans.OrderType = OrderType.SATIS Then
+                        CustumerPoz.ClientId = Trans.ClientId
+                        CustumerPoz.ClientName = Trans.ClientName
                         CustumerPoz.Currency = Parity.CurrencyB.Trim()
-                        CustumerPoz.Credit = Order.Total
-                        ParirPoz.ClientId = Order.ClientId
-                        ParirPoz.ClientName = Order.ClientName
+                        CustumerPoz.Credit = Trans.Total
+                        ParirPoz.ClientId = Trans.ClientId
+                        ParirPoz.ClientName = Trans.ClientName
                         ParirPoz.Currency = Parity.CurrencyA.Trim()
-                        ParirPoz.Debit = Order.Amount
+                        ParirPoz.Debit = Trans.Amount
                         Add(CustumerPoz)
                         Add(ParirPoz)
-                    ElseIf Order.OrderType = OrderType.ALIS Then
-                        CustumerPoz.ClientId = Order.ClientId
-                        CustumerPoz.ClientName = Order.ClientName
+                    ElseIf Trans.OrderType = OrderType.ALIS Then
+                        CustumerPoz.ClientId = Trans.ClientId
+                        CustumerPoz.ClientName = Trans.ClientName
                         CustumerPoz.Currency = Parity.CurrencyA.Trim()
-                        CustumerPoz.Credit = Order.Amount
-                        ParirPoz.ClientId = Order.ClientId
-                        ParirPoz.ClientName = Order.ClientName
+                        CustumerPoz.Credit = Trans.Amount
+                        ParirPoz.ClientId = Trans.ClientId
+                        ParirPoz.ClientName = Trans.ClientName
                         ParirPoz.Currency = Parity.CurrencyB.Trim()
-                        ParirPoz.Debit = Order.Total
+                        ParirPoz.Debit = Trans.Total
                         Add(CustumerPoz)
                         Add(ParirPoz)
                     End If
                 Case Else
             End Select
         End If
-
-        Order = Nothing
     End Sub
 
 End Class

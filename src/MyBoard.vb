@@ -12,8 +12,7 @@ Public Class MyBoard : Inherits BindingList(Of UI.UIBoardItem)
     ''' </summary>
     Public ReadOnly Property FileName As String
         Get
-            Dim str As String = "Display.dat"
-            Return str
+            Return "Display.dat"
         End Get
     End Property
 
@@ -27,8 +26,7 @@ Public Class MyBoard : Inherits BindingList(Of UI.UIBoardItem)
                 ' Blank entries are skipped, including the trailing ones left by the extra line
                 ' break that Save writes.
                 If Not String.IsNullOrEmpty(itm.Trim) Then
-                    Dim ni As New UI.UIBoardItem(itm.Trim)
-                    Me.Add(ni)
+                    Me.Add(New UI.UIBoardItem(itm.Trim))
                 End If
             Next
         End If

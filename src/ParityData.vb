@@ -7,9 +7,7 @@ Public Class ParityData
     End Sub
     Public Sub Read()
         Try
-            Dim Rowno As Integer = 0
-            Dim Updated As New List(Of UIParity)
-            Updated = UIParity.ToList().OrderBy(Function(x) x.RowNo).ToList
+            Dim Updated = UIParity.ToList().OrderBy(Function(x) x.RowNo).ToList
 
             For Each UI As UIParity In Updated
                 UI.OnMetaChanged(Me, Nothing)

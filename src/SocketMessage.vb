@@ -372,7 +372,7 @@ Public Class SocketOrder
                     tr.StatusId = CType(IIf(acc.CheckOrder, OrderStatus.Bekliyor, OrderStatus.Tamamlandı), OrderStatus)
                     SOLVETOR.Orders.Add(tr)
                     RaiseEvent NewOrder(tr)
-                    SendResponse(AccId, rf, ordId, CType(IIf(acc.CheckOrder, OrderCode.Pending, OrderCode.Accept), OrderCode), rate, CInt(tr.TicketNo.ToString))
+                    SendResponse(AccId, rf, ordId, CType(IIf(acc.CheckOrder, OrderCode.Pending, OrderCode.Accept), OrderCode), rate, tr.TicketNo)
                     Return True
                 Else
                     SendResponse(AccId, rf, ordId, OrderCode.DbError, rate, 0)

@@ -58,7 +58,7 @@ Public Class Utils
         ' The result depends on the current long time pattern, and milliseconds are not padded.
         ' 14:05:09.007 gives "1405097". Calls within the same millisecond return the same value.
         Value = Replace(Replace(Now.ToLongTimeString, ":", ""), " ", "")
-        Return Value + CStr(Now.Millisecond.ToString)
+        Return Value + Now.Millisecond.ToString
     End Function
 
     Public Shared ReadOnly Property SkinColor(ByVal CommonColor As String) As Color

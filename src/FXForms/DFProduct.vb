@@ -38,9 +38,8 @@ Public Class DFProduct
             Product.BuyMarj = Utils.ToNumeric(Me.TxtAFormul.Text)
             Product.SellMarj = Utils.ToNumeric(TxtSFormul.Text)
             Product.IsActive = Me.CheckEdit1.Checked
-            Dim i As Boolean = Product.Save()
             ' On a failed save the dialog stays open and no product is added to the list.
-            If Not i Then
+            If Not Product.Save() Then
                 MessageBox.Show("Bilgileriniz Kayıt Edilemedi.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If

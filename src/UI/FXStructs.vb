@@ -176,15 +176,13 @@ Public Class UIProduct : Implements IDisposable
     Public ReadOnly Property Buy As Decimal
         Get
             ' With no parity found, BuyPrice is 0, so Buy shows the margin alone.
-            Dim t As Decimal = BuyPrice + _BuyMarj
-            Return t
+            Return BuyPrice + _BuyMarj
         End Get
     End Property
     <Browsable(True)>
     Public ReadOnly Property Sell As Decimal
         Get
-            Dim t As Decimal = SellPrice + _SellMarj
-            Return t
+            Return SellPrice + _SellMarj
         End Get
     End Property
     Public ReadOnly Property Spread As Decimal

@@ -14,42 +14,41 @@ Public Class OpenOrders : Inherits BindingList(Of OrderItem)
         If Parity Is Nothing Then
             Exit Sub
         End If
-        Dim Order = Trans
         Dim newItm = New OrderItem
         Dim Amount As Double
         Dim Total As Double
         ' Any other transaction type adds no row.
-        If Order.TransType = TransactionType.EMIR Then
-            Amount = Order.Amount
-            Total = Order.Total
-            newItm.ClientId = Order.AccountId
-            newItm.ClientName = Order.AccountName
-            newItm.Symbol = Order.Parity
-            newItm.ParityId = Order.ParityId
+        If Trans.TransType = TransactionType.EMIR Then
+            Amount = Trans.Amount
+            Total = Trans.Total
+            newItm.ClientId = Trans.AccountId
+            newItm.ClientName = Trans.AccountName
+            newItm.Symbol = Trans.Parity
+            newItm.ParityId = Trans.ParityId
             ' Gelen ALIS and Giden SATIS keep Amount positive and make Total negative; the other
             ' two cases do the reverse. Example: Gelen ALIS with Amount 100 and Total 3000 gives
             ' 100 and -3000.
-            If Order.Direction = Direction.Gelen And Order.OrderType = OrderType.ALIS Then
-                newItm.ClientId = Order.AccountId
-                newItm.ClientName = Order.AccountName
+            If Trans.Direction = Direction.Gelen And Trans.OrderType = OrderType.ALIS Then
+                newItm.ClientId = Trans.AccountId
+                newItm.ClientName = Trans.AccountName
                 Amount = +Amount
                 Total = -1 * Total
-            ElseIf Order.Direction = Direction.Gelen And Order.OrderType = OrderType.SATIS Then
-                newItm.ClientId = Order.AccountId
-                newItm.ClientName = Order.AccountName
+            ElseIf Trans.Direction = Direction.Gelen And Trans.OrderType = OrderType.SATIS Then
+                newItm.ClientId = Trans.AccountId
+                newItm.ClientName = Trans.AccountName
                 Amount = -1 * Amount
                 Total = +Total
             End If
 
             ' For Giden the counterparty's ClientId and ClientName replace the account set above.
-            If Order.Direction = Direction.Giden And Order.OrderType = OrderType.ALIS Then
-                newItm.ClientId = Order.ClientId
-                newItm.ClientName = Order.ClientName
+            If Trans.Direction = Direction.Giden And Trans.OrderType = OrderType.ALIS Then
+                newItm.ClientId = Trans.ClientId
+                newItm.ClientName = Trans.ClientName
                 Amount = -1 * Amount
                 Total = +Total
-            ElseIf Order.Direction = Direction.Giden And Order.OrderType = OrderType.SATIS Then
-                newItm.ClientId = Order.ClientId
-                newItm.ClientName = Order.ClientName
+            ElseIf Trans.Direction = Direction.Giden And Trans.OrderType = OrderType.SATIS Then
+                newItm.ClientId = Trans.ClientId
+                newItm.ClientName = Trans.ClientName
                 Amount = +Amount
                 Total = -1 * Total
             End If
@@ -69,7 +68,6 @@ Public Class OpenOrders : Inherits BindingList(Of OrderItem)
         Else
             MyBase.Add(newItm)
         End If
-        Order = Nothing
     End Sub
 
 

@@ -147,7 +147,7 @@ Public Class UIBoardItem
         ' Returns Nothing when any text field is empty; otherwise it writes the same six-field
         ' layout the constructor reads.
         If Not String.IsNullOrEmpty(MetaCode) And Not String.IsNullOrEmpty(Code) And Not String.IsNullOrEmpty(Description) Then
-            Return (MetaCode.ToString & ";" & Code.ToString & ";" & Description.ToString & ";" & Factor.ToString & ";" & BuyMarj.ToString & ";" & SellMarj.ToString)
+            Return (MetaCode & ";" & Code & ";" & Description & ";" & Factor.ToString & ";" & BuyMarj.ToString & ";" & SellMarj.ToString)
         End If
     End Function
 
