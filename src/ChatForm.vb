@@ -83,19 +83,19 @@ Public Class ChatForm
         ' empties, not one per keystroke. Clearing the box after a send also sends "0".
         If Not String.IsNullOrEmpty(Me.TxtMessage.Text) And Not OldStatus Then
             OldStatus = True
-            Using Socket As New SocketMessage
-                Socket.Command = HIK.ASMES.CommandType.MessageWrite
-                Socket.arg = {Program.AccountId.ToString,
+            Using msg As New SocketMessage
+                msg.Command = HIK.ASMES.CommandType.MessageWrite
+                msg.arg = {Program.AccountId.ToString,
                               Me.ChatFriend.ClientId.ToString, "1"}
-                Socket.SendWithThread()
+                msg.SendWithThread()
             End Using
         End If
         If String.IsNullOrEmpty(Me.TxtMessage.Text) And OldStatus Then
             OldStatus = False
-            Using Socket As New SocketMessage
-                Socket.Command = HIK.ASMES.CommandType.MessageWrite
-                Socket.arg = {Program.AccountId.ToString, Me.ChatFriend.ClientId.ToString, "0"}
-                Socket.SendWithThread()
+            Using msg As New SocketMessage
+                msg.Command = HIK.ASMES.CommandType.MessageWrite
+                msg.arg = {Program.AccountId.ToString, Me.ChatFriend.ClientId.ToString, "0"}
+                msg.SendWithThread()
             End Using
         End If
     End Sub

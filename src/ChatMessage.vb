@@ -83,12 +83,12 @@ Public Class ChatMessage
         End Get
     End Property
     Function Send() As Boolean
-        Using Socket As New SocketMessage
-            Socket.Command = HIK.ASMES.CommandType.Message
-            Socket.arg = {Program.AccountId, Me.ClientId, Me.Message}
+        Using msg As New SocketMessage
+            msg.Command = HIK.ASMES.CommandType.Message
+            msg.arg = {Program.AccountId, Me.ClientId, Me.Message}
             ' Saved locally only after the socket send succeeds. A failed save still returns
             ' True, since the message went out.
-            If Socket.Send Then
+            If msg.Send Then
                 Me.Save()
                 Return True
             Else

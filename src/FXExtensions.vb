@@ -70,9 +70,9 @@ Module FXExtensions
         Dim lista As New List(Of TResult)
 
         For Each item As TSource In list
-            Dim old As TResult = CType(GetType(TResult).GetConstructor(New Type() {}).Invoke(New Object() {}), TResult)
-            Update(old, item)
-            lista.Add(old)
+            Dim converted As TResult = CType(GetType(TResult).GetConstructor(New Type() {}).Invoke(New Object() {}), TResult)
+            Update(converted, item)
+            lista.Add(converted)
         Next
 
         Return lista
@@ -83,9 +83,9 @@ Module FXExtensions
         Dim lista As New List(Of TResult)
 
         For Each item As TSource In list
-            Dim old As TResult = CType(GetType(TResult).GetConstructor(New Type() {}).Invoke(New Object() {}), TResult)
-            Update(old, item)
-            lista.Add(old)
+            Dim converted As TResult = CType(GetType(TResult).GetConstructor(New Type() {}).Invoke(New Object() {}), TResult)
+            Update(converted, item)
+            lista.Add(converted)
         Next
 
         Return lista
@@ -93,14 +93,14 @@ Module FXExtensions
 
     <System.Runtime.CompilerServices.Extension()> _
     Public Function ConvertTo(Of TResult)(ByVal Item As Object) As TResult
-        Dim old As TResult = CType(GetType(TResult).GetConstructor(New Type() {}).Invoke(New Object() {}), TResult)
+        Dim converted As TResult = CType(GetType(TResult).GetConstructor(New Type() {}).Invoke(New Object() {}), TResult)
         Try
             For Each p As System.Reflection.PropertyInfo In Item.GetType().GetProperties()
                 If p.CanWrite Then
-                    For Each n As System.Reflection.PropertyInfo In old.GetType().GetProperties
+                    For Each n As System.Reflection.PropertyInfo In converted.GetType().GetProperties
                         If n.CanWrite And n.Name = p.Name Then
                             Try
-                                n.SetValue(old, p.GetValue(Item, Nothing), Nothing)
+                                n.SetValue(converted, p.GetValue(Item, Nothing), Nothing)
                             Catch ex As Exception
                             End Try
                             Exit For
@@ -110,7 +110,7 @@ Module FXExtensions
             Next
         Catch ex As Exception
         End Try
-        Return old
+        Return converted
     End Function
 
     <System.Runtime.CompilerServices.Extension()> _

@@ -26,8 +26,8 @@ Public Class FrmDisplay
       ConditionsEditor.ShowDialog(View)
     End If
     If e.KeyCode = Keys.F8 Then
-      Dim Show As New ShowProperties(View)
-      Show.Show(Me.ParentForm)
+      Dim p As New ShowProperties(View)
+      p.Show(Me.ParentForm)
     End If
     If e.KeyCode = Keys.F9 Then
       If MessageBox.Show("Layout will be saved.", "", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then

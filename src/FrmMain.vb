@@ -219,8 +219,8 @@ Public Class FrmMain
                 Frm.Show(Me)
 
             Case "DISPLAY"
-                Dim Fvck As New FrmDisplay
-                Fvck.Show()
+                Dim Frm As New FrmDisplay
+                Frm.Show()
             Case "LIVETV"
                 ShowPanel(Nothing, PanelType.FXTV)
             Case "OPENORDERS"
@@ -391,13 +391,13 @@ Public Class FrmMain
 
             Case PanelType.ISLEMLER
 
-                Dim Gird As New GirdTransaction
-                Gird.LayoutName = Type.ToString
-                Gird.Dock = DockStyle.Fill
-                Gird.Datasource = SOLVETOR.Orders
-                Gird.View.ExpandAllGroups()
-                Panel.Controls.Add(Gird)
-                Gird.NullText = "İşlem Listeniz Boş"
+                Dim Grid As New GirdTransaction
+                Grid.LayoutName = Type.ToString
+                Grid.Dock = DockStyle.Fill
+                Grid.Datasource = SOLVETOR.Orders
+                Grid.View.ExpandAllGroups()
+                Panel.Controls.Add(Grid)
+                Grid.NullText = "İşlem Listeniz Boş"
             Case PanelType.BAKIYELER
                 Dim Grid As New GridControl
                 Grid.LayoutName = Type.ToString
@@ -424,14 +424,14 @@ Public Class FrmMain
                 ' this exit also skips the ClosedPanel hookup below.
                 If Member.Provider = False Then Exit Sub
 
-                Dim Gird As New GirdTransaction
-                Gird.LayoutName = Type.ToString
+                Dim Grid As New GirdTransaction
+                Grid.LayoutName = Type.ToString
                 Panel.Text = "AÇIK POZİSYONLAR"
-                Gird.Dock = DockStyle.Fill
-                Gird.Datasource = SOLVETOR.OpenOrders
-                Gird.View.ExpandAllGroups()
-                Panel.Controls.Add(Gird)
-                Gird.NullText = "İşlem Listeniz Boş"
+                Grid.Dock = DockStyle.Fill
+                Grid.Datasource = SOLVETOR.OpenOrders
+                Grid.View.ExpandAllGroups()
+                Panel.Controls.Add(Grid)
+                Grid.NullText = "İşlem Listeniz Boş"
 
         End Select
         ' Closing disposes the panel instead of hiding it, so reopening that type builds a new

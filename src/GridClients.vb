@@ -66,12 +66,12 @@ Public Class GridClients
         End If
     End Sub
     Private Sub GridControl1_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles Me.CellValueChanged
-        Dim uproduct As UIClient
+        Dim client As UIClient
         ' The focused row is saved, not the row in e, so each toggle is saved the moment it
         ' changes. If the save fails, a message is shown and the new value stays in the grid.
-        uproduct = DirectCast(Me.View.GetFocusedRow, Trader.UI.UIClient)
+        client = DirectCast(Me.View.GetFocusedRow, Trader.UI.UIClient)
 
-        If Not uproduct.Save Then
+        If Not client.Save Then
             MessageBox.Show("Bilgiler Kayıt Edilemedi.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End If
@@ -95,12 +95,12 @@ Public Class GridClients
                 End Using
             Case MButton.Remove
 
-                Dim rproduct As UIClient
-                rproduct = DirectCast(Me.View.GetFocusedRow, UIClient)
+                Dim client As UIClient
+                client = DirectCast(Me.View.GetFocusedRow, UIClient)
                 ' The row leaves the grid only after both the delete and the removal from
                 ' SOLVETOR.Clients succeed.
-                If rproduct.Delete Then
-                    If SOLVETOR.Clients.Remove(rproduct) Then Me.View.RefreshData()
+                If client.Delete Then
+                    If SOLVETOR.Clients.Remove(client) Then Me.View.RefreshData()
 
                 End If
             Case MButton.Refresh

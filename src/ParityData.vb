@@ -9,13 +9,13 @@ Public Class ParityData
         Try
             Dim Updated = UIParity.ToList().OrderBy(Function(x) x.RowNo).ToList
 
-            For Each UI As UIParity In Updated
-                UI.OnMetaChanged(Me, Nothing)
-                Dim nIndex As Integer = Me.ToList().FindIndex(Function(f) f.Id = UI.Id)
+            For Each Parity As UIParity In Updated
+                Parity.OnMetaChanged(Me, Nothing)
+                Dim nIndex As Integer = Me.ToList().FindIndex(Function(f) f.Id = Parity.Id)
                 If nIndex = -1 Then
-                    Me.Add(UI)
+                    Me.Add(Parity)
                 Else
-                    Me(nIndex).Update(UI)
+                    Me(nIndex).Update(Parity)
                 End If
             Next
             Me.FastRemoveAll(Function(e) Not Updated.ToList().Exists(Function(N) N.Id = e.Id))

@@ -58,12 +58,12 @@ Public Class SOLVETOR
             Case "TL"
                 Return 1
             Case Else
-                Dim UI As UIParity = Parities.ToList.Find(Function(f) f.CurrencyA = Currency And f.CurrencyB = "TL")
-                If UI IsNot Nothing Then
+                Dim Parity As UIParity = Parities.ToList.Find(Function(f) f.CurrencyA = Currency And f.CurrencyB = "TL")
+                If Parity IsNot Nothing Then
                     If PriceType = OrderType.ALIS Then
-                        Return UI.Buy
+                        Return Parity.Buy
                     Else
-                        Return UI.Sell
+                        Return Parity.Sell
                     End If
                 End If
                 Return 0

@@ -146,67 +146,67 @@ Public Class Socket
 
         Dim Result As New SocketMessage(e.Mesaj)
         Try
-            Dim scm As Task
+            Dim Handler As Task
 
             Select Case Result.Command
                 Case CommandType.Price
                     ' Most commands are handed to a new task so the receive handler returns at
                     ' once. These tasks may run in any order relative to each other, while AllData
                     ' below is raised on the receiving thread itself.
-                    scm = New Task(Sub() onPriceRecived(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() onPriceRecived(Result))
+                    Handler.Start()
 
                 Case CommandType.AllData
                     onPriceRecived(Result)
 
                 Case CommandType.ClientResponse
 
-                    scm = New Task(Sub() OnClientStatusRecived(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() OnClientStatusRecived(Result))
+                    Handler.Start()
 
                 Case CommandType.Message
 
-                    scm = New Task(Sub() OnMessageRecived(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() OnMessageRecived(Result))
+                    Handler.Start()
 
                 Case CommandType.MessageWrite
 
-                    scm = New Task(Sub() OnMessageWriting(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() OnMessageWriting(Result))
+                    Handler.Start()
 
                 Case CommandType.ProductChanged
 
-                    scm = New Task(Sub() OnProductChanged(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() OnProductChanged(Result))
+                    Handler.Start()
 
                 Case CommandType.GroupChanged
 
-                    scm = New Task(Sub() OnGroupChanged(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() OnGroupChanged(Result))
+                    Handler.Start()
 
                 Case CommandType.ClientChanged
-                    scm = New Task(Sub() onClientChanged(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() onClientChanged(Result))
+                    Handler.Start()
 
                 Case CommandType.Order
 
-                    scm = New Task(Sub() onOrderRecive(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() onOrderRecive(Result))
+                    Handler.Start()
 
                 Case CommandType.OrderResponse
-                    scm = New Task(Sub() OnOrderResponse(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() OnOrderResponse(Result))
+                    Handler.Start()
 
                 Case CommandType.OrderStatusChanged
-                    scm = New Task(Sub() OnOrderStatusChanged(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() OnOrderStatusChanged(Result))
+                    Handler.Start()
 
                 Case CommandType.Terminate
                     Program.ParentForm.BeginInvoke(New MethodInvoker(Sub() Program.Terminate("Başka Bir Bilgisayardan(IP Adresi:" & Result.arg(0) & ") Oturum Açıldığı için Program Kapatıldı.")))
 
                 Case CommandType.AllClose
-                    scm = New Task(Sub() UI.UITransaction.ReciveMetaTicket(Result))
-                    scm.Start()
+                    Handler = New Task(Sub() UI.UITransaction.ReciveMetaTicket(Result))
+                    Handler.Start()
 
                 ' These commands do nothing beyond the liveness update above.
                 Case CommandType.Ping
@@ -268,8 +268,8 @@ Public Class Socket
             ' and "R" removes. Any other mode, or an unknown product id, changes nothing.
             Dim mode As String = Result.arg(0)
             Dim productid As Integer = ToNumeric(Result.arg(1))
-            Dim buylimit = ToNumeric(Result.arg(2))
-            Dim sellimit = ToNumeric(Result.arg(3))
+            Dim BuyMarj = ToNumeric(Result.arg(2))
+            Dim SellMarj = ToNumeric(Result.arg(3))
             Dim value = Result.arg(4)
 
             Dim index = SOLVETOR.Providers.ToList.FindIndex(Function(p) p.ProductId = productid)
@@ -278,8 +278,8 @@ Public Class Socket
             ' An update touches only the first provider found with this ProductId.
             If mode = "U" Then
                 SOLVETOR.Providers(index).IsActive = (value = 1)
-                SOLVETOR.Providers(index).BuyMarj = buylimit
-                SOLVETOR.Providers(index).SellMarj = sellimit
+                SOLVETOR.Providers(index).BuyMarj = BuyMarj
+                SOLVETOR.Providers(index).SellMarj = SellMarj
             ElseIf mode = "R" Then
                 ' AllowRemove is raised only around this one Remove and then lowered again.
                 SOLVETOR.Providers.AllowRemove = True

@@ -76,28 +76,26 @@ Public Class DFClientInfo
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         If (Client IsNot Nothing) Then
             Try
-                Using Z = New UIClient
-                    ' The Client passed in is changed in place before saving, so it keeps the
-                    ' edited values even when Save fails.
-                    Client.AccountId = Program.AccountId
-                    ' With no group picked, EditValue is Nothing and CInt gives 0.
-                    Client.GroupId = CInt(CmbFiyatGrubu.EditValue)
-                    Client.Factor = CInt(txtkaldirac.EditValue)
-                    Client.Teminat = CDec(TxtTeminat.EditValue)
-                    Client.ML = CDec(TxtML.EditValue)
-                    Client.MC = CDec(TxtMC.EditValue)
-                    Client.MS = CDec(TxtMs.EditValue)
-                    Client.IsBuy = ChkBuy.Checked
-                    Client.IsSell = ChkSell.Checked
-                    Client.CheckOrder = ChkOrder.Checked
-                    Client.IsBlocked = ChkBlocked.Checked
-                    If Client.Save() = False Then
-                        SOLVETOR.Clients.Add(Client)
-                        MessageBox.Show("Client Bilgileri Kayıt Edilemedi.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Else
-                        Me.Close()
-                    End If
-                End Using
+                ' The Client passed in is changed in place before saving, so it keeps the
+                ' edited values even when Save fails.
+                Client.AccountId = Program.AccountId
+                ' With no group picked, EditValue is Nothing and CInt gives 0.
+                Client.GroupId = CInt(CmbFiyatGrubu.EditValue)
+                Client.Factor = CInt(txtkaldirac.EditValue)
+                Client.Teminat = CDec(TxtTeminat.EditValue)
+                Client.ML = CDec(TxtML.EditValue)
+                Client.MC = CDec(TxtMC.EditValue)
+                Client.MS = CDec(TxtMs.EditValue)
+                Client.IsBuy = ChkBuy.Checked
+                Client.IsSell = ChkSell.Checked
+                Client.CheckOrder = ChkOrder.Checked
+                Client.IsBlocked = ChkBlocked.Checked
+                If Client.Save() = False Then
+                    SOLVETOR.Clients.Add(Client)
+                    MessageBox.Show("Client Bilgileri Kayıt Edilemedi.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Else
+                    Me.Close()
+                End If
             Catch ex As Exception
                 MessageBox.Show("Client Bilgileri Kayıt Edilemedi." & vbNewLine & "(" & ex.Message & ")", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try

@@ -76,8 +76,8 @@ Public Class DFClientSearch
     End Sub
     Private Sub ReSend() Handles BtnResend.Click
         If Not String.IsNullOrEmpty(PinCode) Then
-            Dim TimeSpan As Long = DateDiff(DateInterval.Second, PinCodeSendDate, Now)
-            If TimeSpan > 120 Then
+            Dim Elapsed As Long = DateDiff(DateInterval.Second, PinCodeSendDate, Now)
+            If Elapsed > 120 Then
 
                 Using df As New FXData()
                     df.AuthHeaderValue = Authentication
@@ -86,7 +86,7 @@ Public Class DFClientSearch
                     End If
                 End Using
             Else
-                MessageBox.Show("Tekrar Pin Kodu İstemeniz İçin " & (120 - TimeSpan).ToString & " Saniye Beklemelisiniz.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Tekrar Pin Kodu İstemeniz İçin " & (120 - Elapsed).ToString & " Saniye Beklemelisiniz.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Else
             Dim bytes(3) As Byte

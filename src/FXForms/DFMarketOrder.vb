@@ -237,30 +237,30 @@ Public Class DFMarketOrder
                 If Product IsNot Nothing Then
                     If Product.ActiveParity IsNot Nothing Then
                         Try
-                            Dim Temp As Double = 0
+                            Dim QuoteRate As Double = 0
                             If Product.ActiveParity.CurrencyB = "TL" Then
-                                Temp = 1
+                                QuoteRate = 1
                             Else
                                 Dim i As UIParity = (From f As UIParity In SOLVETOR.Parities
                                                     Where f.Code = Product.ActiveParity.CurrencyB).ToList.Find(Function(f As UIParity) True)
                                 If i IsNot Nothing Then
-                                    Temp = i.Buy
+                                    QuoteRate = i.Buy
                                 End If
                             End If
 
-                            Dim Temp2 As Double = 0
+                            Dim MemberRate As Double = 0
                             If Program.Member.Currency = "TL" Then
-                                Temp2 = 1
+                                MemberRate = 1
                             Else
                                 Dim m As UIParity = (From f As UIParity In SOLVETOR.Parities
                                                      Where f.Code = Program.Member.Currency).ToList.Find(Function(f As UIParity) True)
                                 If m IsNot Nothing Then
-                                    Temp2 = m.Buy
+                                    MemberRate = m.Buy
                                 End If
                             End If
 
-                            If Temp2 <> 0 And Temp <> 0 Then
-                                RET = Temp / Temp2
+                            If MemberRate <> 0 And QuoteRate <> 0 Then
+                                RET = QuoteRate / MemberRate
                             Else
                                 RET = 1
                             End If

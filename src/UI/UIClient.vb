@@ -139,12 +139,12 @@ Public Class UIClient
     Public Function OrderCheck(Parity As UIParity, OrderType As OrderType, Amount As Double) As Boolean
         Try
             Dim Rate = SOLVETOR.GetExchangeRate(Parity.CurrencyA, Trader.OrderType.ALIS)
-            Dim MetaFactor = SOLVETOR.GetExchangeRate("USD", Trader.OrderType.ALIS)
+            Dim UsdRate = SOLVETOR.GetExchangeRate("USD", Trader.OrderType.ALIS)
             ' Currency A is valued at its buy rate and divided by the USD rate to get USD. For
             ' example, 1000 units at 30 with USD at 27 give 1111.11.
-            Dim PTotalTL = Math.Round((GetFreeAmount(Parity.Code, OrderType, Amount) * Rate).Divide(MetaFactor), 2)
+            Dim TotalUSD = Math.Round((GetFreeAmount(Parity.Code, OrderType, Amount) * Rate).Divide(UsdRate), 2)
             ' The check is strict, so an order that would use the free limit exactly is refused.
-            If AvaibleLimit - PTotalTL > 0 Then
+            If AvaibleLimit - TotalUSD > 0 Then
                 Return True
             Else
                 Return False
@@ -202,7 +202,7 @@ Public Class UIClient
         Try
             ' Captured before the save so only existing clients are broadcast. New clients are not
             ' broadcast.
-            Dim NewBoard As Boolean = Me.Id = 0
+            Dim IsNew As Boolean = Me.Id = 0
             Using FXData As New FXRemote.FXData
                 FXData.AuthHeaderValue = Program.Authentication
                 If Id = 0 Then
@@ -215,7 +215,7 @@ Public Class UIClient
                 End If
                 Dim tClientSave = FXData.ClientSave(Me.ConvertTo(Of FXRemote.FXClient))
                 If tClientSave IsNot Nothing Then
-                    If Not NewBoard Then
+                    If Not IsNew Then
                         SendClient("C")
                     End If
                     ' Applied after the broadcast, so the message carries the values as they were

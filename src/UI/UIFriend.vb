@@ -53,8 +53,8 @@ Public Class UIFriend : Implements IDisposable, INotifyPropertyChanged
         Return True
     End Function
 
-    Protected Overridable Sub OnPropertyChanged(ByVal propertyName__1 As String)
-        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName__1))
+    Protected Overridable Sub OnPropertyChanged(ByVal propertyName As String)
+        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
     End Sub
 
     ''' <summary>

@@ -92,7 +92,7 @@ Public Class UIGroup : Implements IDisposable, INotifyPropertyChanged
         ' parse depends on this machine's settings.
         l.AddRange(New String() {Parameter, Program.AccountId.ToString, BuyLimit.ToString, SellLimit.ToString})
         l.Add(IIf(IsActive, "1", "0").ToString)
-        l.AddRange(SOLVETOR.Clients.FindAll(Function(f) f.GroupId = Id).Select(Function(l_) l_.ClientId.ToString).ToArray)
+        l.AddRange(SOLVETOR.Clients.FindAll(Function(f) f.GroupId = Id).Select(Function(c) c.ClientId.ToString).ToArray)
         Using CMessage As New SocketMessage
             CMessage.Command = HIK.ASMES.CommandType.GroupChanged
             CMessage.arg = l.ToArray
@@ -182,8 +182,8 @@ Public Class UIGroup : Implements IDisposable, INotifyPropertyChanged
         Return True
     End Function
 
-    Protected Overridable Sub OnPropertyChanged(ByVal propertyName__1 As String)
-        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName__1))
+    Protected Overridable Sub OnPropertyChanged(ByVal propertyName As String)
+        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
     End Sub
 
     ' IDisposable

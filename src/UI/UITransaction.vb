@@ -153,8 +153,8 @@ Public Class UITransaction
 
     Public Shared Function ReciveMetaTicket(ByVal Result As SocketMessage) As Boolean
         Try
-            Dim AccountId As Integer = ToNumeric(Result.arg(0))
-            Dim Transaction = SOLVETOR.Orders.ToList.Find(Function(f) f.OrderId = AccountId)
+            Dim OrderId As Integer = ToNumeric(Result.arg(0))
+            Dim Transaction = SOLVETOR.Orders.ToList.Find(Function(f) f.OrderId = OrderId)
             If Transaction Is Nothing Then Return False
             Dim OrderTn As Integer = ToNumeric(Result.arg(1))
             Dim InstPrice = ToNumeric(Result.arg(2))
@@ -170,7 +170,7 @@ Public Class UITransaction
                 Transaction.TicketNo = OrderTn
                 Transaction.Price = CDec(AskPrice)
                 Transaction.StatusId = OrderStatus.Tamamlandı
-                HedgeOrder(AccountId, CStr(OrderTn), BidPrice)
+                HedgeOrder(OrderId, CStr(OrderTn), BidPrice)
                 Return True
             End If
         Catch ex As Exception
