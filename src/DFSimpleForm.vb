@@ -1,9 +1,7 @@
 Imports System.Data
 Imports System.Threading
 
-Imports DORDERIX.ASMES
-Imports DORDERIX.ASMES.Entity
-Imports DORDERIX.ASMES.UI
+Imports HIK.ASMES
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraCharts
 Imports DevExpress.XtraBars

@@ -1,4 +1,3 @@
-Imports DORDERIX.ASIP
 Imports System.ComponentModel
 Imports System.Runtime.CompilerServices
 

@@ -1,6 +1,5 @@
 ' Stand-in for the command enum of the socket library HIK.ASMES (ASMESLIB). It holds every
-' member the program uses under either of its names (HIK.ASMES and DORDERIX.ASMES), NEWORDER
-' too. The numbers travel on the wire as "{n}", so the relay stand-in shares this enum.
+' member the program uses, NEWORDER too. The numbers travel on the wire as "{n}", so the relay stand-in shares this enum.
 Namespace HIK.ASMES
     Public Enum CommandType
         None = 0
