@@ -45,7 +45,6 @@ Public Class DFSimpleForm
     Public Sub setLayout(ByVal View As DevExpress.XtraGrid.Views.Grid.GridView)
         Me.GridProviders.View.HideColumn("Valor")
         View.HideColumn("Selected", "Provider", "BuyPrice", "SellPrice", "Spread", "HasChanged", "IsActive", "IsBlocked")
-        View.HideColumn("Selected", "Provider", "BuyPrice", "SellPrice", "Spread", "HasChanged", "IsActive", "IsBlocked")
         GridProvidersT.View.HideColumn("Category")
         View.Appearance.Row.Font = New Font("Tahoma", 12)
         View.LevelIndent = 0

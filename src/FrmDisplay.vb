@@ -31,7 +31,7 @@ Public Class FrmDisplay
     End If
     If e.KeyCode = Keys.F9 Then
       If MessageBox.Show("Layout will be saved.", "", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-        [SaveLayout]()
+        SaveLayout()
       End If
     End If
 
@@ -42,7 +42,7 @@ Public Class FrmDisplay
     ' restores when LayoutName is not empty.
     LayoutName = "Display"
     Grid.DataSource = SOLVETOR.MyBoard
-    [RestoreLayout]()
+    RestoreLayout()
   End Sub
 
   '------------------------------------------------------------------------------------

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Trader
 
-''' <summary>The login window's jobs (issue 3) against the stand-in server.</summary>
+''' <summary>The login window's jobs against the stand-in server.</summary>
 <Collection("Program")>
 Public Class LoginTests
     ''' <summary>Opens the login window as the program does, then types a server code and leaves the field.</summary>

@@ -1,7 +1,7 @@
 Imports HIK.ASMES
 Imports Trader
 
-''' <summary>The socket link's jobs (issue 5) against the stand-in relay.</summary>
+''' <summary>The socket link's jobs against the stand-in relay.</summary>
 <Collection("Program")>
 Public Class SocketTests
     ''' <summary>Logs the trader in behind the licence check, as BtnLogin_Click goes on, and connects Socket.</summary>
