@@ -225,6 +225,18 @@ Public Class DFMarketOrder
     End Property
 
     ''' <summary>
+    ''' TL counts as 1; any other currency gives the Buy of the parity with that code, or 0 when
+    ''' there is none.
+    ''' </summary>
+    Private Shared Function BuyRate(ByVal Currency As String) As Double
+        If Currency = "TL" Then Return 1
+        Dim i As UIParity = (From f As UIParity In SOLVETOR.Parities
+                             Where f.Code = Currency).ToList.Find(Function(f As UIParity) True)
+        If i IsNot Nothing Then Return i.Buy
+        Return 0
+    End Function
+
+    ''' <summary>
     ''' Factor from the quote currency (CurrencyB) into the member's currency. TL counts as 1 on
     ''' either side; otherwise it is that currency's Buy rate over the member currency's Buy rate.
     ''' Example: 30 / 35 = 0.857. A zero or missing rate gives 1.
@@ -237,27 +249,8 @@ Public Class DFMarketOrder
                 If Product IsNot Nothing Then
                     If Product.ActiveParity IsNot Nothing Then
                         Try
-                            Dim QuoteRate As Double = 0
-                            If Product.ActiveParity.CurrencyB = "TL" Then
-                                QuoteRate = 1
-                            Else
-                                Dim i As UIParity = (From f As UIParity In SOLVETOR.Parities
-                                                    Where f.Code = Product.ActiveParity.CurrencyB).ToList.Find(Function(f As UIParity) True)
-                                If i IsNot Nothing Then
-                                    QuoteRate = i.Buy
-                                End If
-                            End If
-
-                            Dim MemberRate As Double = 0
-                            If Program.Member.Currency = "TL" Then
-                                MemberRate = 1
-                            Else
-                                Dim m As UIParity = (From f As UIParity In SOLVETOR.Parities
-                                                     Where f.Code = Program.Member.Currency).ToList.Find(Function(f As UIParity) True)
-                                If m IsNot Nothing Then
-                                    MemberRate = m.Buy
-                                End If
-                            End If
+                            Dim QuoteRate As Double = BuyRate(Product.ActiveParity.CurrencyB)
+                            Dim MemberRate As Double = BuyRate(Program.Member.Currency)
 
                             If MemberRate <> 0 And QuoteRate <> 0 Then
                                 RET = QuoteRate / MemberRate
